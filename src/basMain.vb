@@ -157,21 +157,6 @@ Module basMain
   Public Const GC_strJyoken_WildCard As String = "ワイルドカード"
 
   ''' <summary>
-  ''' Auto selects the wide-character entry points on NT-based Windows, so Japanese values are read
-  ''' and written intact.
-  ''' </summary>
-  Private Declare Auto Function GetPrivateProfileString Lib "kernel32.dll" (<MarshalAs(UnmanagedType.LPTStr)> ByVal lpApplicationName As String, _
-                      <MarshalAs(UnmanagedType.LPTStr)> ByVal lpKeyName As String, _
-                      <MarshalAs(UnmanagedType.LPTStr)> ByVal lpDefault As String, _
-                      <MarshalAs(UnmanagedType.LPTStr)> ByVal lpReturnedString As StringBuilder, _
-                      ByVal nSize As UInt32, _
-                      <MarshalAs(UnmanagedType.LPTStr)> ByVal lpFileName As String) As UInt32
-  Private Declare Auto Function WritePrivateProfileString Lib "kernel32.dll" (ByVal lpApplicationName As String, _
-                  ByVal lpKeyName As String, _
-                  ByVal lpString As String, _
-                  ByVal lpFilename As String) As Boolean
-
-  ''' <summary>
   ''' This is the maximum number of characters read for one value. Longer values come back
   ''' truncated.
   ''' </summary>
