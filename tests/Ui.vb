@@ -14,6 +14,8 @@ Public Module Ui
   Public ReadOnly Answers As New Queue(Of Object)
   ''' <summary>The text of each message box answered, in order.</summary>
   Public ReadOnly Messages As New List(Of String)
+  ''' <summary>After a minute every modal window is cancelled, so a failing test cannot hang.</summary>
+  Private started As Integer
 
   Public Class FormAction
     Public ReadOnly FormType As Type
@@ -48,10 +50,12 @@ Public Module Ui
       End Sub)
     Answers.Clear()
     Messages.Clear()
+    started = Environment.TickCount
     thread.SetApartmentState(Threading.ApartmentState.STA)
     thread.Start()
     thread.Join()
     If failure IsNot Nothing Then Throw New Exception(failure.ToString(), failure)
+    Assert.True(Environment.TickCount - started < 60000, "timed out: " & String.Join(" / ", Messages))
   End Sub
 
   ''' <summary>
@@ -92,7 +96,9 @@ Public Module Ui
     Dim head As Object
     For Each frm As Form In Application.OpenForms.Cast(Of Form)().ToList()
       head = If(Answers.Count > 0, Answers.Peek(), Nothing)
-      If frm.GetType().Name = "MessageBoxForm" AndAlso frm.Visible Then
+      If Environment.TickCount - started > 60000 Then
+        If frm.Modal Then frm.DialogResult = DialogResult.Cancel
+      ElseIf frm.GetType().Name = "MessageBoxForm" AndAlso frm.Visible Then
         Messages.Add(CStr(Field(frm, "msgbox_text")))
         If TypeOf head Is DialogResult Then
           frm.DialogResult = CType(Answers.Dequeue(), DialogResult)
