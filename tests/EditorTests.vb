@@ -1,0 +1,32 @@
+''' <summary>Job 11: the external editor setting and its use.</summary>
+Public Class EditorTests
+
+  <Fact>
+  Public Sub EditorSetThroughFrmEditorRunsWithFileAndLine()
+    Dim dir As String = Ui.NewFolder("edit.exe", "#!/bin/sh" & vbLf & "echo ""$@"" > ""$(dirname ""$0"")/args.txt""" & vbLf)
+    Dim script As String = IO.Path.Combine(dir, "edit.exe")
+    Diagnostics.Process.Start("chmod", "+x " & script).WaitForExit()
+    Ui.Run(
+      Sub()
+        Dim frm As frmMain = Ui.StartMain()
+        Ui.OnForm(Of frmEditor)(Sub(f)
+                                  f.txtEditor.Text = script & " %P -n%L"
+                                  f.btnSet.PerformClick()
+                                End Sub)
+        frm.mnSetEditor.PerformClick()
+
+        Assert.Equal(script & " %P -n%L", gstrPathEditor)
+        Assert.Equal(script & " %P -n%L", gfGetIniInfo("FILE", "EDITOR"))
+
+        gsEditorExecute("/data/a.txt", 12)
+        Dim args As String = IO.Path.Combine(dir, "args.txt")
+        For i As Integer = 1 To 100
+          If IO.File.Exists(args) AndAlso IO.File.ReadAllText(args).Length > 0 Then Exit For
+          Threading.Thread.Sleep(50)
+        Next
+        Assert.Equal("/data/a.txt -n12", IO.File.ReadAllText(args).Trim())
+        Assert.Empty(Ui.Messages)
+      End Sub)
+  End Sub
+
+End Class
