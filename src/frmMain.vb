@@ -2355,7 +2355,7 @@ Public Class frmMain
                     Exit Sub
                 End If
                 '処理前フォルダの[末尾フォルダから]の\を除く
-                strTmp = txtSearchFolder.Text.TrimEnd(IO.Path.PathSeparator)
+                strTmp = txtSearchFolder.Text.TrimEnd(IO.Path.DirectorySeparatorChar)
                 '処理前フォルダの[末尾フォルダ]のみを取り出す
                 strTmp = strTmp.Substring(strTmp.LastIndexOf(IO.Path.DirectorySeparatorChar))
                 strSave = "対象フォルダのフォルダ構成のまま、指定したパスにフォルダを作成し、編集済みファイルを格納します。"
