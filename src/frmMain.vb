@@ -1439,10 +1439,12 @@ Public Class frmMain
             Select Case gstuScr.EDIT.intSelectExec
                 Case 0  '全部置換
                     strResult = strObjData
-                    ' Each pass searches again from the start of the text already replaced.
+                    ' Each pass searches on from the end of the B just put in (intY is reused as
+                    ' that position), so a B that contains A is not replaced again.
                     ' "a-b-c" with A="-" and B="+" gives "a+b+c".
+                    intY = 0
                     Do
-                        middleID = strResult.IndexOf(strA, bSearchType)
+                        middleID = strResult.IndexOf(strA, intY, bSearchType)
                         If middleID = -1 Then
                             Exit Do
                         End If
@@ -1452,6 +1454,7 @@ Public Class frmMain
                         End If
                         strBuff = strResult.Substring(middleID + strA.Length)
                         strResult = HZStop & strB & strBuff
+                        intY = middleID + strB.Length
                     Loop
                     strResult = fAddBlank(strResult, intFrntBlank, intBackBlank)
                 Case 1  '先頭から置換
