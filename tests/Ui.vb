@@ -14,7 +14,7 @@ Public Module Ui
   Public ReadOnly Answers As New Queue(Of Object)
   ''' <summary>The text of each message box answered, in order.</summary>
   Public ReadOnly Messages As New List(Of String)
-  ''' <summary>After a minute every modal window is cancelled, so a failing test cannot hang.</summary>
+  ''' <summary>After a minute every modal window is cancelled, and after two the thread is stopped, so a failing test cannot hang.</summary>
   Private started As Integer
 
   Public Class FormAction
@@ -53,7 +53,10 @@ Public Module Ui
     started = Environment.TickCount
     thread.SetApartmentState(Threading.ApartmentState.STA)
     thread.Start()
-    thread.Join()
+    If Not thread.Join(120000) Then
+      thread.Abort()
+      Assert.True(False, "hung: " & String.Join(" / ", Messages))
+    End If
     If failure IsNot Nothing Then Throw New Exception(failure.ToString(), failure)
     Assert.True(Environment.TickCount - started < 60000, "timed out: " & String.Join(" / ", Messages))
   End Sub
@@ -82,6 +85,26 @@ Public Module Ui
       IO.File.WriteAllText(IO.Path.Combine(dir, files(i)), files(i + 1))
     Next
     Return dir
+  End Function
+
+  ''' <summary>INI text: the area, find and edit slots 0 as the settings dialogs write them.</summary>
+  Public Function AreaIni(dir As String, Optional pattern As String = "*.txt") As String
+    Return String.Join(vbLf, "[SAVE_AREA0]", "SEARCH_FILE=" & pattern, "SEARCH_FOLDER=" & dir, "SUB_FOLDER=True", "")
+  End Function
+
+  Public Function FindIni(word As String, Optional jyoken As String = "を含む") As String
+    Return String.Join(vbLf, "[SAVE_FIND0]", "FIND_LIST_W1=" & word, "FIND_LIST_J1=" & jyoken, "FORMULA=「" & word & " " & jyoken & "」", "")
+  End Function
+
+  Public Function EditIni(target As ctlEdit.ExecTarget, kbn As ctlEdit.ExecKbn, idx As Integer, a As String, b As String,
+                          save As ctlEdit.SaveKbn, Optional saveTo As String = "") As String
+    Return String.Join(vbLf, "[SAVE_EDIT0]", "TARGET=" & CInt(target), "EXEC_KBN=" & CInt(kbn), "EXEC_IDX=" & idx,
+                       "VAL_A=""" & a & """", "VAL_B=""" & b & """", "SAVE_METHOD=" & CInt(save), "SAVE_FOLDER=" & saveTo, "SAVE_EXT=" & saveTo, "")
+  End Function
+
+  ''' <summary>Calls one of the program's own private methods; ByRef arguments come back in args.</summary>
+  Public Function Invoke(obj As Object, name As String, ParamArray args As Object()) As Object
+    Return obj.GetType().GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(obj, args)
   End Function
 
   Private Function Field(obj As Object, name As String) As Object
