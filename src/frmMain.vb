@@ -1610,7 +1610,7 @@ Public Class frmMain
                         ' Counted from the end: "abcdef" with X=2 and A="Z" gives "abcdeZf".
                         strResult = strObjData.Insert(strObjData.Length - intX + 1, strA)
                     Else
-                        strResult = strA & Space(intX + 1 - strObjData.Length) & strObjData
+                        strResult = strA & Space(intX - 1 - strObjData.Length) & strObjData
                     End If
             End Select
             ' Applied after every mode, so the removed blanks come back as spaces.
