@@ -2019,7 +2019,7 @@ Public Class frmMain
         Dim encMain As System.Text.Encoding = System.Text.Encoding.Default
         '文字コードを取得
         If 0 < bytesTmp.Length Then
-            objStr.Read(bytesTmp, 0, bytesTmp.Length - 1)
+            objStr.Read(bytesTmp, 0, bytesTmp.Length)
             objStr.Close()
             encMain = fGetCode(bytesTmp)
             If encMain Is Nothing Then
@@ -2049,14 +2049,12 @@ Public Class frmMain
         Try
             'バイナリ・Unicode 判定
             For intLoop = 0 To intLen - 1
-                If bytFileVal(intLoop) <> 0 Then
                     If bytFileVal(intLoop) <= &H6 OrElse bytFileVal(intLoop) = &H7F OrElse bytFileVal(intLoop) = &HFF Then
                         intBinCnt = intBinCnt + 1
                         If intLen - 1 > intLoop AndAlso bytFileVal(intLoop) = 0 AndAlso _
                             intLoop > 0 AndAlso bytFileVal(intLoop - 1) <= &H7F Then
                             intUni = intUni + 1
                         End If
-                    End If
                 End If
             Next intLoop
             If intBinCnt > 0 Then
