@@ -25,6 +25,21 @@ Public Class EditorTests
           Threading.Thread.Sleep(50)
         Next
         Assert.Equal("/data/a.txt -n12", IO.File.ReadAllText(args).Trim())
+
+        ' With no editor set, Notepad opens the file: here the stand-in in stubs/, first on PATH.
+        Ui.OnForm(Of frmEditor)(Sub(f)
+                                  f.txtEditor.Clear()
+                                  f.btnSet.PerformClick()
+                                End Sub)
+        frm.mnSetEditor.PerformClick()
+        Assert.Equal("", gfGetIniInfo("FILE", "EDITOR", "unset"))
+        Dim path As String = Environment.GetEnvironmentVariable("PATH")
+        Environment.SetEnvironmentVariable("PATH", IO.Path.GetFullPath(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../stubs")) & ":" & path)
+        Try
+          gsEditorExecute("/data/a.txt", 12)
+        Finally
+          Environment.SetEnvironmentVariable("PATH", path)
+        End Try
         Assert.Empty(Ui.Messages)
       End Sub)
   End Sub
