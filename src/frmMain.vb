@@ -1717,7 +1717,7 @@ Public Class frmMain
 
         Try
             If Not IsNothing(gstrExtNon) AndAlso gstrExtNon.Length > 0 Then
-                strChkExt = IO.Path.GetExtension(strFilePath).Substring(1).ToUpper()
+                strChkExt = IO.Path.GetExtension(strFilePath).TrimStart("."c).ToUpper()
                 '対象外拡張子にマッチする場合は[False]を返す
                 If Array.IndexOf(gstrExtNon, strChkExt) > -1 Then
                     Return False
