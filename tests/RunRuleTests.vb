@@ -127,17 +127,18 @@ Public Class RunRuleTests
   Public Sub TargetsAndExcludedExtensionsChooseWhatIsEdited()
     Dim results As New List(Of String)
     For Each target As ctlEdit.ExecTarget In {ctlEdit.ExecTarget.TargetElse, ctlEdit.ExecTarget.TargetAllR}
-      Dim dir As String = Ui.NewFolder("a.txt", "abc" & vbLf & "x" & vbLf & "abc", "b.log", "abc")
+      Dim dir As String = Ui.NewFolder("a.txt", "abc" & vbLf & "x" & vbLf & "abc", "b.log", "abc", "Makefile", "abc" & vbLf & "y")
       Ui.Run(
         Sub()
           Dim frm As frmMain = Ui.StartMain(Ui.AreaIni(dir, "*.*") & Ui.FindIni("abc") & "[FILE]" & vbLf & "UNEXEC=LOG" & vbLf &
                                             Ui.EditIni(target, ctlEdit.ExecKbn.Ins, 0, "#", "", ctlEdit.SaveKbn.SaveOver))
           frm.btnFindToEdit.PerformClick()
-          results.Add(gintExtExecCnt & gintExtNotExecCnt & "|" & IO.File.ReadAllText(IO.Path.Combine(dir, "a.txt")) & "|" & IO.File.ReadAllText(IO.Path.Combine(dir, "b.log")))
+          results.Add(gintExtExecCnt & gintExtNotExecCnt & "|" & String.Join("|", {"a.txt", "b.log", "Makefile"}.Select(Function(n) IO.File.ReadAllText(IO.Path.Combine(dir, n)))))
+          Assert.Equal("処理は正常終了しました。", String.Join(" / ", Ui.Messages.Skip(1)))
         End Sub)
     Next
-    Assert.Equal({"11|abc" & vbCrLf & "#x" & vbCrLf & "abc" & vbCrLf & "|abc",
-                  "11|#abc" & vbCrLf & "#x" & vbCrLf & "#abc" & vbCrLf & "|abc"}, results)
+    Assert.Equal({"21|abc" & vbCrLf & "#x" & vbCrLf & "abc" & vbCrLf & "|abc|abc" & vbCrLf & "#y" & vbCrLf,
+                  "21|#abc" & vbCrLf & "#x" & vbCrLf & "#abc" & vbCrLf & "|abc|#abc" & vbCrLf & "#y" & vbCrLf}, results)
   End Sub
 
   <Fact>
