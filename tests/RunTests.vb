@@ -126,9 +126,9 @@ Public Class RunTests
   <Fact>
   Public Sub EditKeepsEachFilesEncoding()
     Dim dir As String = Ui.NewFolder()
-    Dim encodings As Text.Encoding() = {Text.Encoding.GetEncoding(932), Text.Encoding.GetEncoding(51932)}
+    Dim encodings As Text.Encoding() = {932, 51932, 50220, 65001, 1200}.Select(Function(cp) Text.Encoding.GetEncoding(cp)).ToArray()
     For Each enc As Text.Encoding In encodings
-      IO.File.WriteAllBytes(IO.Path.Combine(dir, enc.CodePage & ".txt"), enc.GetBytes(Crlf("日本語のテキストです。", "テストの行")))
+      IO.File.WriteAllBytes(IO.Path.Combine(dir, enc.CodePage & ".txt"), enc.GetPreamble().Concat(enc.GetBytes(Crlf("日本語のテキストです。", "テストの行"))).ToArray())
     Next
     Ui.Run(
       Sub()
@@ -137,7 +137,7 @@ Public Class RunTests
         frm.btnEdit.PerformClick()
       End Sub)
     For Each enc As Text.Encoding In encodings
-      Assert.Equal(enc.GetBytes(Crlf("日本語のテキストです。", "試験の行")), IO.File.ReadAllBytes(IO.Path.Combine(dir, enc.CodePage & ".txt")))
+      Assert.Equal(enc.GetPreamble().Concat(enc.GetBytes(Crlf("日本語のテキストです。", "試験の行"))), IO.File.ReadAllBytes(IO.Path.Combine(dir, enc.CodePage & ".txt")))
     Next
   End Sub
 
