@@ -14,7 +14,10 @@ Public Module Ui
   Public ReadOnly Answers As New Queue(Of Object)
   ''' <summary>The text of each message box answered, in order.</summary>
   Public ReadOnly Messages As New List(Of String)
-  ''' <summary>After a minute every modal window is cancelled, and after two the thread is stopped, so a failing test cannot hang.</summary>
+  ''' <summary>
+  ''' When the test began. After a minute every modal window is cancelled, and after two the
+  ''' thread is stopped, so that a failing test cannot hang.
+  ''' </summary>
   Private started As Integer
 
   Public Class FormAction
