@@ -83,8 +83,8 @@ Public Class frmSetEdit
             Dim blnChk As Boolean
             Dim intResult As DialogResult
 
-            ' When neither branch runs, intResult stays at its default value, and the check below
-            ' goes on because gblnCloseConfirm is False.
+            ' When neither branch runs, nothing is asked: intResult stays None and the check below
+            ' goes on.
             If gblnCloseConfirm = True AndAlso gblnCalledByMain = True Then
                 intResult = MessageBox.Show("編集処理内容を設定します。" & vbCrLf & _
                                             "よろしいですか？", _
@@ -98,12 +98,12 @@ Public Class frmSetEdit
                                             MessageBoxButtons.YesNoCancel, _
                                             MessageBoxIcon.Question)
             End If
-            If gblnCloseConfirm = True AndAlso intResult = Windows.Forms.DialogResult.Cancel Then
+            If intResult = Windows.Forms.DialogResult.Cancel Then
                 Exit Sub
             End If
-            ' Answering No skips the check and the transfer, so gblnSetBtn stays False and nothing
-            ' is saved on close.
-            If gblnCloseConfirm = False OrElse intResult = Windows.Forms.DialogResult.Yes Then
+            ' Answering No skips the check and the transfer, so gblnSetBtn and gblnExecFlg stay
+            ' False: nothing is saved on close, and the result list runs no edit.
+            If intResult = Windows.Forms.DialogResult.None OrElse intResult = Windows.Forms.DialogResult.Yes Then
                 blnChk = ctlEdit.InputCheck()
                 ' A failed input check leaves the dialog open with mblnAskExit unchanged.
                 If blnChk = False Then
@@ -113,6 +113,7 @@ Public Class frmSetEdit
                 '画面入力の設定
                 sGetInputData()
                 gblnSetBtn = True
+                gblnExecFlg = True
                 'NOTE: 設定ボタンで入力データを保存するかを利用者が選択できる様にする
                 'と無駄なファイル読込と書込が発生し処理速度が低下するため、
                 '「設定」「実行」押下時には入力データを保存することとする。
@@ -120,7 +121,6 @@ Public Class frmSetEdit
             ' Must be cleared before Close, or FormClosing would ask again and skip saving.
             mblnAskExit = False
 
-            gblnExecFlg = True
             Me.Close()
         Catch ex As Exception
             MessageBox.Show(ex.Message, "エラー", MessageBoxButtons.OK, MessageBoxIcon.Error)
