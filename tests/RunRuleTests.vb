@@ -159,4 +159,25 @@ Public Class RunRuleTests
     Assert.Equal({932, 51932, 50220, 65001, 1200}, found)
   End Sub
 
+  <Fact>
+  Public Sub ResultListEditRunsOnlyWhenAnsweredYes()
+    Dim dir As String = Ui.NewFolder("a.txt", "abc")
+    Ui.Run(
+      Sub()
+        Dim frm As frmMain = Ui.StartMain(Ui.AreaIni(dir) & Ui.FindIni("abc") &
+                                          Ui.EditIni(ctlEdit.ExecTarget.TargetFind, ctlEdit.ExecKbn.Rep, 0, "abc", "xyz", ctlEdit.SaveKbn.SaveOver))
+        gblnCloseConfirm = False
+        Ui.OnForm(Of frmResult)(Sub(f)
+                                  f.mnColSelAll.PerformClick()
+                                  f.mnExecEdit.PerformClick()
+                                  f.mnExecClose.PerformClick()
+                                End Sub)
+        Ui.OnForm(Of frmSetEdit)(Sub(f) f.btnExec.PerformClick())
+        Ui.Answers.Enqueue(DialogResult.No)
+        frm.btnFind.PerformClick()
+        Assert.Equal("一覧で選択したものを対象として編集処理を行います。" & vbCrLf & "よろしいですか？", Ui.Messages.Last())
+      End Sub)
+    Assert.Equal("abc", IO.File.ReadAllText(IO.Path.Combine(dir, "a.txt")))
+  End Sub
+
 End Class
