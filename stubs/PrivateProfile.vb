@@ -15,7 +15,7 @@ Module PrivateProfile
                                           ByVal nSize As UInt32, _
                                           ByVal lpFileName As String) As UInt32
     Dim lines As List(Of String) = fReadLines(lpFileName)
-    Dim intIdx As Integer = fFindKey(lines, lpApplicationName, lpKeyName)
+    Dim intIdx As Integer = fFindKey(lines, fFindSection(lines, lpApplicationName), lpKeyName)
     Dim strValue As String = If(lpDefault, "").Trim()
 
     If intIdx > -1 Then
@@ -55,7 +55,7 @@ Module PrivateProfile
           lines.Add(lpKeyName & "=" & lpString)
         End If
       Else
-        intIdx = fFindKey(lines, lpApplicationName, lpKeyName)
+        intIdx = fFindKey(lines, intSection, lpKeyName)
         If lpString Is Nothing Then
           If intIdx > -1 Then lines.RemoveAt(intIdx)
         ElseIf intIdx > -1 Then
@@ -90,9 +90,9 @@ Module PrivateProfile
     Return If(intIdx = -1, lines.Count, intIdx)
   End Function
 
-  ''' <summary>The index of the line "strKey=..." inside the section, or -1.</summary>
-  Private Function fFindKey(ByVal lines As List(Of String), ByVal strSection As String, ByVal strKey As String) As Integer
-    Dim intSection As Integer = fFindSection(lines, strSection)
+  ''' <summary>The index of the line "strKey=..." inside the section whose header is at
+  ''' intSection (-1 for none), or -1.</summary>
+  Private Function fFindKey(ByVal lines As List(Of String), ByVal intSection As Integer, ByVal strKey As String) As Integer
     Dim i As Integer
     If intSection = -1 Then Return -1
     For i = intSection + 1 To fSectionEnd(lines, intSection) - 1
