@@ -3,9 +3,8 @@ Public Class EditorTests
 
   <Fact>
   Public Sub EditorSetThroughFrmEditorRunsWithFileAndLine()
-    Dim dir As String = Ui.NewFolder("edit.exe", "#!/bin/sh" & vbLf & "echo ""$@"" > ""$(dirname ""$0"")/args.txt""" & vbLf)
-    Dim script As String = IO.Path.Combine(dir, "edit.exe")
-    Diagnostics.Process.Start("chmod", "+x " & script).WaitForExit()
+    Dim dir As String = Ui.NewFolder()
+    Dim script As String = Ui.RecordingEditor(dir)
     Ui.Run(
       Sub()
         Dim frm As frmMain = Ui.StartMain()

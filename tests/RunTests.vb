@@ -36,16 +36,15 @@ Public Class RunTests
 
   <Fact>
   Public Sub ResultListTicksCopiesSavesExportsOpensAndEditsTicked()
-    Dim dir As String = Ui.NewFolder("a.txt", Crlf("abc 1", "x", "abc 2"), "sub/b.txt", Crlf("abc 3"), "c.bak", "abc",
-                                     "edit.exe", "#!/bin/sh" & vbLf & "echo ""$@"" > ""$(dirname ""$0"")/args.txt""" & vbLf)
+    Dim dir As String = Ui.NewFolder("a.txt", Crlf("abc 1", "x", "abc 2"), "sub/b.txt", Crlf("abc 3"), "c.bak", "abc")
+    Dim editor As String = Ui.RecordingEditor(dir)
     Dim outDir As String = Ui.NewFolder()
     Dim ticks As New List(Of String)
     Dim clip As String = ""
-    Diagnostics.Process.Start("chmod", "+x " & IO.Path.Combine(dir, "edit.exe")).WaitForExit()
     Ui.Run(
       Sub()
         Dim frm As frmMain = Ui.StartMain(Ui.AreaIni(dir, "*.*") & Ui.FindIni("abc") & "[FILE]" & vbLf & "UNEXEC=BAK;EXE" & vbLf &
-                                          "EDITOR=" & IO.Path.Combine(dir, "edit.exe") & " %P:%L" & vbLf)
+                                          "EDITOR=" & editor & " %P:%L" & vbLf)
         Ui.OnForm(Of frmResult)(
           Sub(f)
             Dim tick = Sub(m As ToolStripMenuItem)

@@ -90,6 +90,14 @@ Public Module Ui
     Return dir
   End Function
 
+  ''' <summary>Writes dir/edit.exe, a script that records its arguments in dir/args.txt; returns its path.</summary>
+  Public Function RecordingEditor(dir As String) As String
+    Dim script As String = IO.Path.Combine(dir, "edit.exe")
+    IO.File.WriteAllText(script, "#!/bin/sh" & vbLf & "echo ""$@"" > ""$(dirname ""$0"")/args.txt""" & vbLf)
+    Diagnostics.Process.Start("chmod", "+x " & script).WaitForExit()
+    Return script
+  End Function
+
   ''' <summary>INI text: the area, find and edit slots 0 as the settings dialogs write them.</summary>
   Public Function AreaIni(dir As String, Optional pattern As String = "*.txt") As String
     Return String.Join(vbLf, "[SAVE_AREA0]", "SEARCH_FILE=" & pattern, "SEARCH_FOLDER=" & dir, "SUB_FOLDER=True", "")
