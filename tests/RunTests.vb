@@ -140,6 +140,28 @@ Public Class RunTests
     Next
   End Sub
 
+  ''' <summary>Run under the README's ja_JP.SJIS locale, whose ANSI code page is Shift_JIS as on a Japanese Windows.</summary>
+  <Fact>
+  Public Sub AnsiCodePageFindsShiftJisAndKeepsAsciiWithoutBom()
+    Dim dir As String = Ui.NewFolder("b.txt", "plain ascii")
+    IO.File.WriteAllBytes(IO.Path.Combine(dir, "a.txt"), Text.Encoding.GetEncoding(932).GetBytes(Crlf("東京都", "大阪", "東京駅")))
+    Dim rows As New List(Of String)
+    Ui.Run(
+      Sub()
+        Dim frm As frmMain = Ui.StartMain(Ui.AreaIni(dir) & Ui.FindIni("東京") &
+                                          Ui.EditIni(ctlEdit.ExecTarget.TargetAllR, ctlEdit.ExecKbn.Rep, 0, "ascii", "text", ctlEdit.SaveKbn.SaveOver))
+        Ui.OnForm(Of frmResult)(
+          Sub(f)
+            rows.AddRange(f.dgvResult.Rows.Cast(Of DataGridViewRow)().Select(Function(r) String.Join("|", r.Cells(2).Value, r.Cells(3).Value)))
+            f.mnExecClose.PerformClick()
+          End Sub)
+        frm.btnFind.PerformClick()
+        frm.btnEdit.PerformClick()
+      End Sub)
+    Assert.Equal({"1|東京都", "3|東京駅"}, rows)
+    Assert.Equal(Text.Encoding.ASCII.GetBytes("plain text" & vbCrLf), IO.File.ReadAllBytes(IO.Path.Combine(dir, "b.txt")))
+  End Sub
+
   <Fact>
   Public Sub FourSaveMethodsWriteWhereTheySay()
     Dim results As New List(Of String)
