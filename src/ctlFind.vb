@@ -430,7 +430,7 @@ ERR10:
             intSpc = strSentence.LastIndexOf(Space(1))
 
             'Find関連を作るときに使いやすいようにコレクションに追加
-            FindWords.Add(strSentence.Substring(0, intSpc).Trim)
+            FindWords.Add(strSentence.Substring(0, intSpc))
             FindJyokens.Add(strSentence.Substring(intSpc).Trim)
 
             ' Each sentence enters the text as " 「sentence」". btnBack rebuilds this same form from

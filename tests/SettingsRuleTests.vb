@@ -59,7 +59,7 @@ Public Class SettingsRuleTests
     Ui.Run(
       Sub()
         Dim c As ctlFind = Open(Of frmSetFind)().ctlFind
-        AddSentences(c, "a", "b")
+        AddSentences(c, "a", "b", " c ")
         c.btnLeft.PerformClick()
         c.lstSentence.SelectedIndex = 0 : c.btnCopy.PerformClick()
         c.btnAnd.PerformClick()
@@ -73,6 +73,11 @@ Public Class SettingsRuleTests
         Assert.Equal({"( 「a を含む」 And 「b を含む」|2", "( 「a を含む」 And|1", "( 「a を含む」|1", "(|0", "|0"}, steps)
         Assert.False(c.InputCheck())
         Assert.Equal({"条件式が入力されていません。"}, Ui.Messages)
+
+        ' A word with blanks around it is found again as it stands in the formula.
+        c.lstSentence.SelectedIndex = 2 : c.btnCopy.PerformClick()
+        c.btnBack.PerformClick()
+        Assert.Equal("|0", c.txtFormula.Text & "|" & c.FindWords.Count)
       End Sub)
   End Sub
 
