@@ -39,9 +39,9 @@ Public Class frmExt
 
       ' 配列初期化
       gstrExtNon = Nothing
-      ' Resetting to one slot leaves no old entries behind. When the list is empty, the value
-      ' written to the ini file is an empty string.
-      ReDim gstrExtNon(0)
+      ' Resetting to no slot leaves no old entries behind. When the list is empty, the array stays
+      ' empty and the value written to the ini file is an empty string.
+      ReDim gstrExtNon(-1)
 
       strExt = ""
       If Me.lstExt.Items.Count > 0 Then

@@ -399,9 +399,9 @@ Public Class frmMain
             gstrPathEditor = gfGetIniInfo("FILE", "EDITOR", Nothing)
             Dim strTmp As String = gfGetIniInfo("FILE", "UNEXEC", Nothing)
             gstrExtNon = Nothing
-            ' Split always returns at least one element, so an empty value gives one empty entry
-            ' and gstrExtNon.Length is then 1.
-            gstrExtNon = strTmp.Split(";"c)
+            ' Empty entries are dropped, so an empty value gives no entry and gstrExtNon.Length
+            ' is then 0.
+            gstrExtNon = strTmp.Split(New Char() {";"c}, StringSplitOptions.RemoveEmptyEntries)
 
             'オプション設定の終了確認メッセージ表示設定
             Me.mnOptionMsgArea.Checked = CBool(gfGetIniInfo("OPTION", "CONFIRM_AREA", True))

@@ -111,12 +111,22 @@ Public Class SettingsTests
 
   <Fact>
   Public Sub ExcludedExtensionIsSavedAndRefusedInPatterns()
-    Dim dir As String = Ui.NewFolder("a.txt", "x")
+    Dim dir As String = Ui.NewFolder("a.txt", "x", "Makefile", "x")
+    Dim rows As Integer
     Ui.Run(
       Sub()
         Dim frm As frmMain = Ui.StartMain(
-          "[SAVE_AREA0]" & vbLf & "SEARCH_FILE=*.txt; *.bak" & vbLf & "SEARCH_FOLDER=" & dir & vbLf &
+          "[SAVE_AREA0]" & vbLf & "SEARCH_FILE=*" & vbLf & "SEARCH_FOLDER=" & dir & vbLf &
           "[SAVE_FIND0]" & vbLf & "FIND_LIST_W1=x" & vbLf & "FIND_LIST_J1=を含む" & vbLf & "FORMULA=「x を含む」" & vbLf)
+        ' With no excluded extension, a file without extension is searched too.
+        Ui.OnForm(Of frmResult)(
+          Sub(f)
+            rows = f.dgvResult.RowCount
+            f.mnExecClose.PerformClick()
+          End Sub)
+        frm.btnFind.PerformClick()
+        Assert.Equal(2, rows)
+
         Ui.OnForm(Of frmExt)(
           Sub(f)
             f.txtExt.Text = "bak" : f.btnAdd.PerformClick()
@@ -127,8 +137,23 @@ Public Class SettingsTests
         Assert.Equal({"BAK"}, gstrExtNon)
         Assert.Equal("BAK", gfGetIniInfo("FILE", "UNEXEC"))
 
+        frm.txtSearchFile.Text = "*.txt; *.bak"
         frm.btnFind.PerformClick()
         Assert.Contains("指定した対象ファイルの中に、処理対象外の拡張子が含まれています。", Ui.Messages)
+
+        ' An emptied list is saved, and the dialog opens on it again without an error.
+        Ui.OnForm(Of frmExt)(
+          Sub(f)
+            f.lstExt.SelectedIndex = 0 : Ui.Invoke(f.lstExt, "OnClick", EventArgs.Empty)
+            f.btnDel.PerformClick()
+            f.Close()
+          End Sub)
+        frm.mnSetExt.PerformClick()
+        Assert.Equal("", gfGetIniInfo("FILE", "UNEXEC", "none"))
+        Dim shown As Integer = Ui.Messages.Count
+        Ui.OnForm(Of frmExt)(Sub(f) f.Close())
+        frm.mnSetExt.PerformClick()
+        Assert.Equal(shown, Ui.Messages.Count)
       End Sub)
   End Sub
 
