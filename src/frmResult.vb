@@ -270,6 +270,9 @@ Public Class frmResult
 
         Try
             With dgvResult
+                ' Commits a tick still being edited, which CellClick cannot move away from when
+                ' the list has one row.
+                .EndEdit()
                 For i = 0 To .RowCount - 1
                     ' Stops at the first ticked row; it only needs to know that one exists.
                     If CBool(.Item(0, i).Value) = True Then

@@ -95,6 +95,31 @@ Public Class RunTests
   End Sub
 
   <Fact>
+  Public Sub ResultListEditsASingleHitTickedByAClick()
+    Dim dir As String = Ui.NewFolder("a.txt", "abc")
+    Ui.Run(
+      Sub()
+        Dim frm As frmMain = Ui.StartMain(Ui.AreaIni(dir) & Ui.FindIni("abc") &
+                                          Ui.EditIni(ctlEdit.ExecTarget.TargetFind, ctlEdit.ExecKbn.Rep, 0, "abc", "xyz", ctlEdit.SaveKbn.SaveOver))
+        gblnCloseConfirm = False
+        Ui.OnForm(Of frmResult)(
+          Sub(f)
+            ' As a click leaves it: the tick shown, its cell still in edit mode and not committed.
+            f.dgvResult.CurrentCell = f.dgvResult.Item(0, 0)
+            f.dgvResult.BeginEdit(False)
+            CType(f.dgvResult.CurrentCell, DataGridViewCheckBoxCell).EditingCellFormattedValue = True
+            f.dgvResult.NotifyCurrentCellDirty(True)
+            f.mnExecEdit.PerformClick()
+            f.mnExecClose.PerformClick()
+          End Sub)
+        Ui.OnForm(Of frmSetEdit)(Sub(f) f.btnExec.PerformClick())
+        frm.btnFind.PerformClick()
+        Assert.Equal("処理は正常終了しました。", Ui.Messages.Last())
+      End Sub)
+    Assert.Equal(Crlf("xyz"), IO.File.ReadAllText(IO.Path.Combine(dir, "a.txt")))
+  End Sub
+
+  <Fact>
   Public Sub SearchThenEditChangesOnlyHitLines()
     Dim dir As String = Ui.NewFolder("a.txt", "x abc" & vbLf & "keep" & vbLf & "abc y", "b.txt", "no hit")
     Ui.Run(
