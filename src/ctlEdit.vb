@@ -452,8 +452,8 @@ Public Class ctlEdit
         rbSaveExtEdit.Checked = False                                       '保存設定・項目２（処理前のファイルを拡張子を変えてバックアップ）
         rbSaveExtMake.Checked = False                                       '保存設定・項目３（処理後、拡張子を変えて作成）
         rbSaveOver.Checked = False                                          '保存設定・項目４（処理後、上書き保存）
-        ' btnRef is disabled last because unchecking rbSaveDir just above raises SelectSave, which
-        ' enables btnRef again.
+        ' Unchecking rbSaveDir just above raises SelectSave, which with none checked leaves btnRef
+        ' disabled as well.
         btnRef.Enabled = False                                              '保存設定・参照ボタン非活性化
     End Sub
 
@@ -868,15 +868,16 @@ Public Class ctlEdit
     ''' <remarks></remarks>
     Private Sub SelectSave(ByVal sender As Object, ByVal e As System.EventArgs) Handles rbSaveDir.CheckedChanged, _
     rbSaveExtEdit.CheckedChanged, rbSaveExtMake.CheckedChanged, rbSaveOver.CheckedChanged
-        ' All save inputs start disabled. rbSaveDir enables the folder box and browse button, and
-        ' the two extension options enable the extension box. rbSaveOver leaves everything off.
+        ' All save inputs start disabled. A checked rbSaveDir enables the folder box and browse
+        ' button, and a checked extension option the extension box. rbSaveOver, or none checked,
+        ' leaves everything off.
         txtSaveDir.Enabled = False
         txtSaveExt.Enabled = False
         btnRef.Enabled = False
-        If sender Is rbSaveDir Then
+        If rbSaveDir.Checked Then
             txtSaveDir.Enabled = True
             btnRef.Enabled = True
-        ElseIf sender Is rbSaveExtEdit OrElse sender Is rbSaveExtMake Then
+        ElseIf rbSaveExtEdit.Checked OrElse rbSaveExtMake.Checked Then
             txtSaveExt.Enabled = True
         End If
     End Sub

@@ -186,7 +186,7 @@ Public Class frmMain
                             '要素検索の結果、処理を実行する場合
                             blnExec = fExecuteFunction(Checkbn.Edit, True)
                             '正常終了メッセージを表示
-                            MessageBox.Show("処理は正常終了しました。", "終了", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                            If blnExec Then MessageBox.Show("処理は正常終了しました。", "終了", MessageBoxButtons.OK, MessageBoxIcon.Information)
                         End If
                     Else
                         '検索結果が０件の場合
@@ -2020,12 +2020,12 @@ Public Class frmMain
         '文字コードを取得
         If 0 < bytesTmp.Length Then
             objStr.Read(bytesTmp, 0, bytesTmp.Length)
-            objStr.Close()
             encMain = fGetCode(bytesTmp)
             If encMain Is Nothing Then
                 encMain = System.Text.Encoding.Default
             End If
         End If
+        objStr.Close()
         Return encMain
     End Function
 

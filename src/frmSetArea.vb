@@ -169,9 +169,9 @@ Public Class frmSetArea
     End Sub
 
     'リスト項目選択後処理
-    Private Sub clstFile_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles clstFile.MouseUp
-        ' The preview is rebuilt after the mouse is released, when the toggled check state is
-        ' already in CheckedItems.
+    Private Sub clstFile_MouseUp(ByVal sender As Object, ByVal e As System.EventArgs) Handles clstFile.MouseUp, clstFile.KeyUp
+        ' The preview is rebuilt after the mouse or key is released, when the toggled check state
+        ' is already in CheckedItems.
         txtPreview.Text = sGetListCheckFiles()
     End Sub
 
