@@ -345,7 +345,8 @@ Public Class frmSetFind
                 If .FindWords.Count > 0 Then
                     For i = 0 To .FindWords.Count - 1
                         'INIファイル書き込み
-                        gsSetIniInfo(strKey, "FIND_LIST_W" + (i + 1).ToString(), .FindWords(i).ToString())
+                        ' In double quotes, so that a word keeps its blanks, as the formula holds it.
+                        gsSetIniInfo(strKey, "FIND_LIST_W" + (i + 1).ToString(), """" & .FindWords(i).ToString() & """")
                         ' FindJyokens is read with the same index as FindWords, so it must hold at
                         ' least as many entries.
                         gsSetIniInfo(strKey, "FIND_LIST_J" + (i + 1).ToString(), .FindJyokens(i).ToString())

@@ -44,7 +44,7 @@ Public Class SettingsTests
           Sub(f)
             Dim c As ctlFind = f.ctlFind
             c.txtWord.Text = "abc" : c.cmbJyoken.SelectedIndex = 0 : c.btnAdd.PerformClick()
-            c.txtWord.Text = "x y" : c.cmbJyoken.SelectedIndex = 3 : c.btnAdd.PerformClick()
+            c.txtWord.Text = " x y" : c.cmbJyoken.SelectedIndex = 3 : c.btnAdd.PerformClick()
             c.btnLeft.PerformClick()
             c.lstSentence.SelectedIndex = 0 : c.btnCopy.PerformClick()
             c.btnAnd.PerformClick()
@@ -57,13 +57,14 @@ Public Class SettingsTests
         frm.btnSetFind.PerformClick()
 
         Assert.Contains("条件式が正しくありません。", Ui.Messages)
-        Assert.Equal("( 「abc を含む」 And 「x y で始まらない」 )", gstuScr.FIND.strFormula)
-        Assert.Equal({"abc", "x y"}, gstuScr.FIND.aryFindWords.Cast(Of String)())
+        Assert.Equal("( 「abc を含む」 And 「 x y で始まらない」 )", gstuScr.FIND.strFormula)
+        Assert.Equal({"abc", " x y"}, gstuScr.FIND.aryFindWords.Cast(Of String)())
         Assert.Equal({"を含む", "で始まらない"}, gstuScr.FIND.aryFindJyokens.Cast(Of String)())
         Assert.True(gstuScr.FIND.blnCase)
         Assert.Equal(gstuScr.FIND.strFormula, frm.txtFormula.Text)
         Assert.Equal("大文字と小文字を区別し、行頭と行末の空白を無視せずに検索します。", frm.txtOptFind.Text)
         Assert.Equal(gstuScr.FIND.strFormula, gfGetIniInfo("SAVE_FIND0", "FORMULA"))
+        Assert.Equal(" x y", gfGetIniInfo("SAVE_FIND0", "FIND_LIST_W2"))
       End Sub)
   End Sub
 
