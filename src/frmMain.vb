@@ -2358,10 +2358,10 @@ Public Class frmMain
                 '処理前フォルダの[末尾フォルダから]の\を除く
                 strTmp = txtSearchFolder.Text.TrimEnd(IO.Path.DirectorySeparatorChar)
                 '処理前フォルダの[末尾フォルダ]のみを取り出す
-                strTmp = strTmp.Substring(strTmp.LastIndexOf(IO.Path.DirectorySeparatorChar))
+                strTmp = IO.Path.DirectorySeparatorChar & strTmp.Substring(strTmp.LastIndexOf(IO.Path.DirectorySeparatorChar) + 1).TrimEnd(IO.Path.VolumeSeparatorChar)
                 strSave = "対象フォルダのフォルダ構成のまま、指定したパスにフォルダを作成し、編集済みファイルを格納します。"
-                ' strTmp keeps its leading separator, e.g. "\src" for C:\data\src, so the example
-                ' reads like the path fGetWriteFilePath builds.
+                ' strTmp keeps its leading separator, e.g. "\src" for C:\data\src and "\C" for C:\,
+                ' so the example reads like the path fGetWriteFilePath builds.
                 strExample = "処理前：　[編集元ファイル]＝" & txtSearchFolder.Text & "\test.txt" & vbCrLf & vbCrLf & _
                              "処理後：　[編集元ファイル]＝" & txtSearchFolder.Text & "\test.txt" & vbCrLf & _
                              "　　　　　[編集済ファイル]＝" & gstuScr.EDIT.strSaveDir & strTmp & "\test.txt"

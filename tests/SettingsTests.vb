@@ -107,6 +107,9 @@ Public Class SettingsTests
         Assert.Equal("対象フォルダのフォルダ構成のまま、指定したパスにフォルダを作成し、編集済みファイルを格納します。", frm.txtSaveSet.Text)
         Assert.EndsWith("[編集済ファイル]＝" & saveDir & "/src\test.txt", frm.txtExample.Text)
         Assert.Equal("TargetAllR|Rep|0|""foo""|bar |SaveDir|" & saveDir, reloaded)
+        frm.txtSearchFolder.Text = "/"
+        Ui.Invoke(frm, "sSetSettingVal_Edit")
+        Assert.EndsWith("[編集済ファイル]＝" & saveDir & "/\test.txt", frm.txtExample.Text)
       End Sub)
   End Sub
 
