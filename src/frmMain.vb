@@ -1886,6 +1886,9 @@ Public Class frmMain
                     If strWork.IndexOf(Space(1)) > -1 Then
                         strWorkAry = strWork.Split(Space(1))
                         strRes = fCal(strWorkAry)
+                        ' A longer group keeps its brackets around the result and the rest, so the
+                        ' rescan folds it three tokens at a time, as below.
+                        If strWorkAry.Length > 3 Then strRes = "(" & strRes & Space(1) & String.Join(Space(1), strWorkAry, 3, strWorkAry.Length - 3) & ")"
                     Else
                         strRes = strWork
                     End If

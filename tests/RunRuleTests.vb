@@ -32,6 +32,7 @@ Public Class RunRuleTests
         Assert.True(Eval(frm, "{0} Or ( {1} And {2} )", True, False, False))
         Assert.True(Eval(frm, "( {0} Or ( {1} And {2} ) ) And {3}", False, True, True, True))
         Assert.False(Eval(frm, "( {0} Or ( {1} And {2} ) ) And {3}", False, True, False, True))
+        Assert.True(Eval(frm, "( {0} And {1} Or {2} )", False, False, True))
         frm.mnOptionConn.PerformClick()
         Assert.False(Eval(frm, "{0} かつ {1}", True, False))
         Assert.True(Eval(frm, "{0} または {1}", False, True))
