@@ -24,7 +24,7 @@ Public Class frmMain
     ''' Selects which inputs fInputCheck demands: the formula for Find and Both, and the edit
     ''' settings for Edit and Both.
     ''' </summary>
-    Private Enum Checkbn
+    Private Enum CheckKbn
         Find = 0
         Edit = 1
         Both = 2
@@ -168,11 +168,11 @@ Public Class frmMain
             blnExec = True
 
             '2.検索処理用チェック
-            blnExec = fCommonExec(Checkbn.Find)
+            blnExec = fCommonExec(CheckKbn.Find)
 
             '3.検索処理
             If blnExec Then
-                blnExec = fExecuteFunction(Checkbn.Find, False, blnCheck)
+                blnExec = fExecuteFunction(CheckKbn.Find, False, blnCheck)
                 If blnExec Then
                     If blnCheck Then
                         frmWork = New frmResult()
@@ -184,7 +184,7 @@ Public Class frmMain
                         ' with blnChangeTarget turned on.
                         If gblnExecFlg Then
                             '要素検索の結果、処理を実行する場合
-                            blnExec = fExecuteFunction(Checkbn.Edit, True)
+                            blnExec = fExecuteFunction(CheckKbn.Edit, True)
                             '正常終了メッセージを表示
                             If blnExec Then MessageBox.Show("処理は正常終了しました。", "終了", MessageBoxButtons.OK, MessageBoxIcon.Information)
                         End If
@@ -214,7 +214,7 @@ Public Class frmMain
     ''' The same search as btnFind_Click, but every hit is edited at once, with blnSelect False and
     ''' no result dialog.
     ''' </summary>
-    Private Sub btnSearchToEdit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFindToEdit.Click
+    Private Sub btnFindToEdit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFindToEdit.Click
         Dim blnCheck As Boolean = False '検索結果確認用
         Dim blnExec As Boolean          '処理正常終了フラグ
         Dim strMsg As String            '終了メッセージ
@@ -233,16 +233,16 @@ Public Class frmMain
             blnExec = True
 
             '2.連続処理用チェック
-            blnExec = fCommonExec(Checkbn.Both)
+            blnExec = fCommonExec(CheckKbn.Both)
 
             '3.検索・編集処理
             If blnExec Then
                 '検索処理
-                blnExec = fExecuteFunction(Checkbn.Find, False, blnCheck)
+                blnExec = fExecuteFunction(CheckKbn.Find, False, blnCheck)
                 If blnExec Then
                     If blnCheck Then
                         '検索結果が存在する場合、編集処理実行
-                        blnExec = fExecuteFunction(Checkbn.Edit, False)
+                        blnExec = fExecuteFunction(CheckKbn.Edit, False)
                     Else
                         '検索結果が０件の場合
                         MessageBox.Show("該当するものがありませんでした。", "検索結果", MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -296,11 +296,11 @@ Public Class frmMain
             blnExec = True
 
             '2.編集処理用チェック
-            blnExec = fCommonExec(Checkbn.Edit)
+            blnExec = fCommonExec(CheckKbn.Edit)
 
             '3.編集処理
             If blnExec Then
-                blnExec = fExecuteFunction(Checkbn.Edit, False)
+                blnExec = fExecuteFunction(CheckKbn.Edit, False)
             End If
 
             '4.終了メッセージ表示
@@ -528,7 +528,7 @@ Public Class frmMain
     ''' gstuFileInfo and skips paths it already holds. After an exception the function falls through
     ''' and returns False.
     ''' </summary>
-    Private Function fCommonExec(ByVal enmCheck As Checkbn) As Boolean
+    Private Function fCommonExec(ByVal enmCheck As CheckKbn) As Boolean
         Dim blnCheck As Boolean         '入力チェック結果用
         Try
             '1.入力チェック
@@ -559,7 +559,7 @@ Public Class frmMain
     ''' <summary>
     ''' The first failing check wins, and later checks are skipped while focusObj is set.
     ''' </summary>
-    Private Function fInputCheck(ByVal enmCheck As Checkbn) As Boolean
+    Private Function fInputCheck(ByVal enmCheck As CheckKbn) As Boolean
         Dim strMsg As String = ""   'エラーメッセージ
         Dim focusObj As Button = Nothing    'エラー発生時のフォーカス位置
         Try
@@ -582,7 +582,7 @@ Public Class frmMain
 
             '１－１．検索条件式
             If IsNothing(focusObj) Then
-                If (enmCheck = Checkbn.Find Or enmCheck = Checkbn.Both) AndAlso _
+                If (enmCheck = CheckKbn.Find Or enmCheck = CheckKbn.Both) AndAlso _
                                                 txtFormula.Text.Trim.Length = 0 Then
                     strMsg = "条件式が設定されていません。"
                     focusObj = btnSetFind
@@ -592,7 +592,7 @@ Public Class frmMain
             '２．以下の項目が指定されているかチェック
             '検索対象
             If IsNothing(focusObj) Then
-                If enmCheck = Checkbn.Edit Or enmCheck = Checkbn.Both Then
+                If enmCheck = CheckKbn.Edit Or enmCheck = CheckKbn.Both Then
                     If txtTarget.Text.Trim.Length = 0 Then
                         strMsg = "対象が選択されていません。"
                     ElseIf txtExec.Text.Trim.Length = 0 Then
@@ -710,7 +710,7 @@ Public Class frmMain
     ''' when the user stops the run or an error occurs. blnFindExist is only ever set to True, so
     ''' callers pass False.
     ''' </summary>
-    Private Function fExecuteFunction(ByVal enmExec As Checkbn _
+    Private Function fExecuteFunction(ByVal enmExec As CheckKbn _
                                     , ByVal blnSelect As Boolean _
                                     , Optional ByRef blnFindExist As Boolean = False) As Boolean
         Dim i As Integer                '対象ファイル
@@ -721,13 +721,13 @@ Public Class frmMain
         Try
 
             '0.処理中画面表示
-            If enmExec = Checkbn.Find Then
+            If enmExec = CheckKbn.Find Then
                 strMsg = "検索処理中です"
                 ' Counters are reset only for a search, so an edit run that follows keeps the
                 ' totals from that search.
                 gintExtExecCnt = 0
                 gintExtNotExecCnt = 0
-            ElseIf enmExec = Checkbn.Edit Then
+            ElseIf enmExec = CheckKbn.Edit Then
                 strMsg = "編集処理中です"
             End If
 
@@ -758,17 +758,17 @@ Public Class frmMain
                 Application.DoEvents()  '画面表示
                 '実行対象外の形式か否かを判定（正常以外の場合[False]）
                 If Not gstuFileInfo(i).blnExecTargetExt Then
-                    If enmExec = Checkbn.Find Then
+                    If enmExec = CheckKbn.Find Then
                         '検索処理の場合は件数をカウント（処理対象外）
                         gintExtNotExecCnt = gintExtNotExecCnt + 1
                     End If
                 Else
                     '実行対象の形式の場合
                     'マッチング処理（検索処理の場合は件数をカウント（処理対象内））
-                    If enmExec = Checkbn.Find Then
+                    If enmExec = CheckKbn.Find Then
                         gintExtExecCnt = gintExtExecCnt + 1
                     End If
-                    If enmExec = Checkbn.Find Then
+                    If enmExec = CheckKbn.Find Then
                         ' Only files with an allowed extension are searched. Excluded ones are
                         ' counted in gintExtNotExecCnt.
                         blnResult = fExecuteFind(i, blnSelect)
@@ -780,7 +780,7 @@ Public Class frmMain
                                 blnFindExist = True
                             End If
                         End If
-                    ElseIf enmExec = Checkbn.Edit Then
+                    ElseIf enmExec = CheckKbn.Edit Then
                         blnResult = fExecuteEdit(i, blnSelect)
                         If Not blnResult Then
                             '中断の場合、処理を終了する
@@ -1222,12 +1222,12 @@ Public Class frmMain
             strA = gstuScr.EDIT.strA
             strB = gstuScr.EDIT.strB
             Dim strBuff As String   '文字列操作用文字列
-            Dim HZStop As String    '文字列操作用文字列（処理実データ用）
-            Dim bSearchType As StringComparison = _
+            Dim strHead As String    '文字列操作用文字列（処理実データ用）
+            Dim enmSearchType As StringComparison = _
             StringComparison.CurrentCultureIgnoreCase
             '大文字と小文字を区別
             If gstuScr.EDIT.blnCase Then
-                bSearchType = StringComparison.CurrentCulture
+                enmSearchType = StringComparison.CurrentCulture
             End If
             '行頭行末をチェックした場合
             If gstuScr.EDIT.blnBlank Then
@@ -1280,10 +1280,10 @@ Public Class frmMain
                 Case 4, 5, 6, 7
                     If gstuScr.EDIT.intSelectExec = 4 Or gstuScr.EDIT.intSelectExec = 5 Then
                         '選択文字位置から、文字列A
-                        middleID = strObjData.IndexOf(strA, bSearchType)
+                        middleID = strObjData.IndexOf(strA, enmSearchType)
                     Else
                         '選択文字位置から
-                        middleID = strObjData.LastIndexOf(strA, bSearchType)
+                        middleID = strObjData.LastIndexOf(strA, enmSearchType)
                     End If
                     If middleID > -1 Then
                         ' Modes 4 and 6 keep A and cut after it, while 5 and 7 cut A too. Modes 4
@@ -1303,10 +1303,10 @@ Public Class frmMain
                 Case 8, 9, 10, 11
                     If gstuScr.EDIT.intSelectExec = 8 Or gstuScr.EDIT.intSelectExec = 9 Then
                         '選択文字位置から、文字列A
-                        middleID = strObjData.IndexOf(strA, bSearchType)
+                        middleID = strObjData.IndexOf(strA, enmSearchType)
                     Else
                         '選択文字位置から
-                        middleID = strObjData.LastIndexOf(strA, bSearchType)
+                        middleID = strObjData.LastIndexOf(strA, enmSearchType)
                     End If
                     If middleID > -1 Then
                         ' Modes 8 and 10 keep A, while 9 and 11 drop it. "k=v;x" with A=";" gives
@@ -1329,18 +1329,18 @@ Public Class frmMain
                         gstuScr.EDIT.intSelectExec = 14 Or _
                         gstuScr.EDIT.intSelectExec = 15 Then
                         '選択文字位置から、文字列A
-                        middleID = strObjData.IndexOf(strA, bSearchType)
+                        middleID = strObjData.IndexOf(strA, enmSearchType)
                         If middleID > -1 Then
                             ' Forward search: B is looked for from the start of A onward.
-                            intY = strObjData.IndexOf(strB, middleID, bSearchType)
+                            intY = strObjData.IndexOf(strB, middleID, enmSearchType)
                         End If
                     Else
                         '選択文字位置から
-                        middleID = strObjData.LastIndexOf(strA, bSearchType)
+                        middleID = strObjData.LastIndexOf(strA, enmSearchType)
                         If middleID > -1 Then
                             ' Backward search: B is looked for at or before the last A, so B lies
                             ' left of A and sChangeLH swaps them.
-                            intY = strObjData.LastIndexOf(strB, middleID, bSearchType)
+                            intY = strObjData.LastIndexOf(strB, middleID, enmSearchType)
                         End If
                         ' sChangeLH swaps positions and strings together, so middleID and strA
                         ' always describe the leftmost match, and the lengths added below follow
@@ -1376,9 +1376,9 @@ Public Class frmMain
                                 intY = intY + strB.Length
                             End If
 
-                            HZStop = strObjData.Substring(0, middleID)
+                            strHead = strObjData.Substring(0, middleID)
                             strBuff = strObjData.Substring(intY)
-                            strShoriData = HZStop & strBuff
+                            strShoriData = strHead & strBuff
                             strResult = fAddBlank(strShoriData, intFrntBlank, intBackBlank)
                         End If
                     End If
@@ -1420,11 +1420,11 @@ Public Class frmMain
             strB = gstuScr.EDIT.strB
             strC = gstuScr.EDIT.strC
             Dim strBuff As String   '文字列操作用文字列
-            Dim HZStop As String    '文字列操作用文字列（処理実データ用）
-            Dim bSearchType As StringComparison = StringComparison.CurrentCultureIgnoreCase
+            Dim strHead As String    '文字列操作用文字列（処理実データ用）
+            Dim enmSearchType As StringComparison = StringComparison.CurrentCultureIgnoreCase
             '大文字と小文字を区別
             If gstuScr.EDIT.blnCase Then
-                bSearchType = StringComparison.CurrentCulture
+                enmSearchType = StringComparison.CurrentCulture
             End If
             '行頭行末をチェックした場合
             If gstuScr.EDIT.blnBlank Then
@@ -1444,16 +1444,16 @@ Public Class frmMain
                     ' "a-b-c" with A="-" and B="+" gives "a+b+c".
                     intY = 0
                     Do
-                        middleID = strResult.IndexOf(strA, intY, bSearchType)
+                        middleID = strResult.IndexOf(strA, intY, enmSearchType)
                         If middleID = -1 Then
                             Exit Do
                         End If
-                        HZStop = ""
+                        strHead = ""
                         If middleID > 0 Then
-                            HZStop = strResult.Substring(0, middleID)
+                            strHead = strResult.Substring(0, middleID)
                         End If
                         strBuff = strResult.Substring(middleID + strA.Length)
-                        strResult = HZStop & strB & strBuff
+                        strResult = strHead & strB & strBuff
                         intY = middleID + strB.Length
                     Loop
                     strResult = fAddBlank(strResult, intFrntBlank, intBackBlank)
@@ -1485,16 +1485,16 @@ Public Class frmMain
                     If gstuScr.EDIT.intSelectExec = 3 Or gstuScr.EDIT.intSelectExec = 4 Or _
                         gstuScr.EDIT.intSelectExec = 5 Or gstuScr.EDIT.intSelectExec = 6 Then
                         '選択文字位置から、文字列A
-                        middleID = strObjData.IndexOf(strA, bSearchType)
+                        middleID = strObjData.IndexOf(strA, enmSearchType)
                         If middleID > -1 Then
-                            intY = strObjData.IndexOf(strB, middleID, bSearchType)
+                            intY = strObjData.IndexOf(strB, middleID, enmSearchType)
                         End If
 
                     Else
                         '選択文字位置から
-                        middleID = strObjData.LastIndexOf(strA, bSearchType)
+                        middleID = strObjData.LastIndexOf(strA, enmSearchType)
                         If middleID > -1 Then
-                            intY = strObjData.LastIndexOf(strB, middleID, bSearchType)
+                            intY = strObjData.LastIndexOf(strB, middleID, enmSearchType)
                         End If
                         blnChg = sChangeLH(middleID, strA, intY, strB)
                     End If
@@ -1536,9 +1536,9 @@ Public Class frmMain
                                 intY = intY + strB.Length
                             End If
 
-                            HZStop = strObjData.Substring(0, middleID)
+                            strHead = strObjData.Substring(0, middleID)
                             strBuff = strObjData.Substring(intY)
-                            strShoriData = HZStop & strC & strBuff
+                            strShoriData = strHead & strC & strBuff
                             strResult = fAddBlank(strShoriData, intFrntBlank, intBackBlank)
                         End If
                     End If

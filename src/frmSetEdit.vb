@@ -43,17 +43,17 @@ Public Class frmSetEdit
 
     Private Sub frmSetEdit_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         Try
-            Dim intResult As DialogResult
+            Dim dlgResult As DialogResult
             Dim blnResult As Boolean
 
             ' Cancel keeps the dialog open; OK closes it without saving the input.
             If gblnCloseConfirm = True AndAlso mblnAskExit = True Then
-                intResult = MessageBox.Show("設定せずに画面を閉じます。よろしいですか？", _
+                dlgResult = MessageBox.Show("設定せずに画面を閉じます。よろしいですか？", _
                                             "確認", _
                                             MessageBoxButtons.OKCancel, _
                                             MessageBoxIcon.Question, _
                                             MessageBoxDefaultButton.Button1)
-                If intResult = Windows.Forms.DialogResult.Cancel Then
+                If dlgResult = Windows.Forms.DialogResult.Cancel Then
                     e.Cancel = True
                 End If
                 Exit Try
@@ -81,29 +81,29 @@ Public Class frmSetEdit
     Private Sub btnExec_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExec.Click
         Try
             Dim blnChk As Boolean
-            Dim intResult As DialogResult
+            Dim dlgResult As DialogResult
 
-            ' When neither branch runs, nothing is asked: intResult stays None and the check below
+            ' When neither branch runs, nothing is asked: dlgResult stays None and the check below
             ' goes on.
             If gblnCloseConfirm = True AndAlso gblnCalledByMain = True Then
-                intResult = MessageBox.Show("編集処理内容を設定します。" & vbCrLf & _
+                dlgResult = MessageBox.Show("編集処理内容を設定します。" & vbCrLf & _
                                             "よろしいですか？", _
                                             "確認", _
                                             MessageBoxButtons.YesNoCancel, _
                                             MessageBoxIcon.Question)
             ElseIf gblnCalledByMain = False Then
-                intResult = MessageBox.Show("一覧で選択したものを対象として編集処理を行います。" & vbCrLf & _
+                dlgResult = MessageBox.Show("一覧で選択したものを対象として編集処理を行います。" & vbCrLf & _
                                             "よろしいですか？", _
                                             "確認", _
                                             MessageBoxButtons.YesNoCancel, _
                                             MessageBoxIcon.Question)
             End If
-            If intResult = Windows.Forms.DialogResult.Cancel Then
+            If dlgResult = Windows.Forms.DialogResult.Cancel Then
                 Exit Sub
             End If
             ' Answering No skips the check and the transfer, so gblnSetBtn and gblnExecFlg stay
             ' False: nothing is saved on close, and the result list runs no edit.
-            If intResult = Windows.Forms.DialogResult.None OrElse intResult = Windows.Forms.DialogResult.Yes Then
+            If dlgResult = Windows.Forms.DialogResult.None OrElse dlgResult = Windows.Forms.DialogResult.Yes Then
                 blnChk = ctlEdit.InputCheck()
                 ' A failed input check leaves the dialog open with mblnAskExit unchanged.
                 If blnChk = False Then
@@ -130,7 +130,7 @@ Public Class frmSetEdit
     Private Sub mnScrSet_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnScrSet1.Click, mnScrSet2.Click, mnScrSet3.Click, mnScrSetLast.Click
         Dim blnResult As Boolean
         Dim intNo As Integer
-        Dim intResult As DialogResult
+        Dim dlgResult As DialogResult
         Dim mnu As ToolStripMenuItem
 
         mnu = CType(sender, ToolStripMenuItem)
@@ -138,13 +138,13 @@ Public Class frmSetEdit
         ' reads section "SAVE_EDIT2".
         intNo = CType(mnu.Tag, Integer)
 
-        intResult = MessageBox.Show("現在の入力状態を破棄し、保存データを設定します。" & vbCrLf & _
+        dlgResult = MessageBox.Show("現在の入力状態を破棄し、保存データを設定します。" & vbCrLf & _
                                     "よろしいですか？", _
                                     "確認", _
                                     MessageBoxButtons.YesNo, _
                                     MessageBoxIcon.Question, _
                                     MessageBoxDefaultButton.Button1)
-        If intResult = Windows.Forms.DialogResult.No Then
+        If dlgResult = Windows.Forms.DialogResult.No Then
             Exit Sub
         End If
 
