@@ -97,13 +97,13 @@ Public Class ctlFind
         ' what goes into sentences and FindJyokens.
         With cmbJyoken.Items
             .Clear()
-            .Add("を含む")
-            .Add("を含まない")
-            .Add("で始まる")
-            .Add("で始まらない")
-            .Add("で終わる")
-            .Add("で終わらない")
-            .Add("ワイルドカード")
+            .Add(GC_strJyoken_Include)
+            .Add(GC_strJyoken_NotInclude)
+            .Add(GC_strJyoken_Start)
+            .Add(GC_strJyoken_NotStart)
+            .Add(GC_strJyoken_End)
+            .Add(GC_strJyoken_NotEnd)
+            .Add(GC_strJyoken_WildCard)
         End With
 
         '◇「条件文ができあがっていくコントロール」

@@ -1792,7 +1792,7 @@ Public Class frmMain
                               , ByVal p_strWord As String _
                               , ByVal p_strJyoken As String) As Boolean
         ' Without case sensitivity both sides are upper-cased, and with blank-ignore both are
-        ' trimmed. Conditions are compared with the exact literals below, and an unknown condition
+        ' trimmed. Conditions are compared with the exact GC_strJyoken_ texts, and an unknown condition
         ' gives False.
         Dim blnBuf As Boolean   '判定結果
         Dim wordLen As Integer  '文字列のLen
@@ -1816,19 +1816,19 @@ Public Class frmMain
             blnBuf = False
 
             Select Case p_strJyoken
-                Case "を含む"   'i = 1:含む 
+                Case GC_strJyoken_Include   'i = 1:含む 
                     blnBuf = p_strLdata.Contains(p_strWord)
-                Case "を含まない"   'i = 2:含まない
+                Case GC_strJyoken_NotInclude   'i = 2:含まない
                     blnBuf = Not p_strLdata.Contains(p_strWord)
-                Case "で始まる" 'i = 3:始まる
+                Case GC_strJyoken_Start 'i = 3:始まる
                     blnBuf = p_strLdata.StartsWith(p_strWord)
-                Case "で始まらない" 'i = 4:始まらない
+                Case GC_strJyoken_NotStart 'i = 4:始まらない
                     blnBuf = Not p_strLdata.StartsWith(p_strWord)
-                Case "で終わる" 'i = 5:終わる
+                Case GC_strJyoken_End 'i = 5:終わる
                     blnBuf = p_strLdata.EndsWith(p_strWord)
-                Case "で終わらない" 'i = 6:終わらない
+                Case GC_strJyoken_NotEnd 'i = 6:終わらない
                     blnBuf = Not p_strLdata.EndsWith(p_strWord)
-                Case "ワイルドカード"   'i = 7:ワイルドカード
+                Case GC_strJyoken_WildCard   'i = 7:ワイルドカード
                     ' Like must match the whole line, so the word needs its own wildcards, e.g.
                     ' "*abc*" to find abc anywhere.
                     blnBuf = p_strLdata Like p_strWord

@@ -94,7 +94,7 @@ Public Class frmResult
             For i = 1 To dgvResult.ColumnCount - 1
                 dgvResult.Columns(i).ReadOnly = True
             Next
-            dgvResult.Columns(0).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
+            dgvResult.Columns(colIdx.Sel).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
             dgvResult.Columns(colIdx.Fnm).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleLeft
             dgvResult.Columns(colIdx.Lno).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
             dgvResult.Columns(colIdx.Dat).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleLeft
@@ -238,7 +238,7 @@ Public Class frmResult
                     For i = 0 To .RowCount - 1
                         ' An unset check box value converts to False, so a never-touched row
                         ' becomes ticked.
-                        .Item(0, i).Value = Not CBool(.Item(0, i).Value)
+                        .Item(colIdx.Sel, i).Value = Not CBool(.Item(colIdx.Sel, i).Value)
                     Next
 
                     ' Leaves before the focus shuffle that the all-on and all-off paths do.
@@ -247,7 +247,7 @@ Public Class frmResult
 
                 '全選択・全解除
                 For i = 0 To .RowCount - 1
-                    .Item(0, i).Value = sel
+                    .Item(colIdx.Sel, i).Value = sel
                 Next
             End With
 
@@ -275,7 +275,7 @@ Public Class frmResult
                 .EndEdit()
                 For i = 0 To .RowCount - 1
                     ' Stops at the first ticked row; it only needs to know that one exists.
-                    If CBool(.Item(0, i).Value) = True Then
+                    If CBool(.Item(colIdx.Sel, i).Value) = True Then
                         execLines = True
                         Exit For
                     End If
@@ -301,7 +301,7 @@ Public Class frmResult
                 '処理実行対象一覧登録
                 With dgvResult
                     For i = 0 To .RowCount - 1
-                        If CBool(.Item(0, i).Value) = True Then
+                        If CBool(.Item(colIdx.Sel, i).Value) = True Then
                             ' Hidden columns were stored as strings, so they are converted back to
                             ' array indices here.
                             lngFidx = CInt(.Item(colIdx.Fidx, i).Value)
@@ -453,7 +453,7 @@ Public Class frmResult
                 ' columns are included.
                 For lngCol = 0 To .Columns.Count - 1
                     '選択情報は除く
-                    If lngCol <> 0 Then
+                    If lngCol <> colIdx.Sel Then
                         strResult = strResult + .Item(lngCol, lngRow).Value.ToString + ControlChars.Tab
                     End If
                 Next
