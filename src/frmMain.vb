@@ -1244,9 +1244,9 @@ Public Class frmMain
             ' These mode numbers must stay in step with the descriptions built in
             ' sSetSettingVal_Edit.
             Select Case gstuScr.EDIT.intSelectExec
-                Case 0  '全部削除
+                Case ctlEdit.Exec_Del.TargetRow  '全部削除
                     strResult = ""
-                Case 1  '選択位置から
+                Case ctlEdit.Exec_Del.XtoY  '選択位置から
                     If strObjData.Length > 0 Then
                         ' X is 1-based and Y is a count. "abcdefg" with X=3 and Y=2 gives "abefg".
                         ' A line shorter than X is unchanged, and a line that reaches X but not
@@ -1262,7 +1262,7 @@ Public Class frmMain
                         End If
                     End If
                     strResult = fAddBlank(strResult, intFrntBlank, intBackBlank)
-                Case 2  '先頭から
+                Case ctlEdit.Exec_Del.FromTop_Xmoji  '先頭から
                     strResult = ""
                     ' "abcdef" with X=2 gives "cdef". X at or past the length gives an empty
                     ' result.
@@ -1270,15 +1270,16 @@ Public Class frmMain
                         strResult = strObjData.Remove(0, intX)
                     End If
                     strResult = fAddBlank(strResult, intFrntBlank, intBackBlank)
-                Case 3  '末尾から
+                Case ctlEdit.Exec_Del.FromEnd_Xmoji  '末尾から
                     strResult = ""
                     ' "abcdef" with X=2 gives "abcd".
                     If intX < strObjData.Length Then
                         strResult = strObjData.Substring(0, strObjData.Length - intX)
                     End If
                     strResult = fAddBlank(strResult, intFrntBlank, intBackBlank)
-                Case 4, 5, 6, 7
-                    If gstuScr.EDIT.intSelectExec = 4 Or gstuScr.EDIT.intSelectExec = 5 Then
+                Case ctlEdit.Exec_Del.FromTop_aftA, ctlEdit.Exec_Del.FromTop_aftA_in, _
+                    ctlEdit.Exec_Del.FromEnd_aftA, ctlEdit.Exec_Del.FromEnd_aftA_in
+                    If gstuScr.EDIT.intSelectExec = ctlEdit.Exec_Del.FromTop_aftA Or gstuScr.EDIT.intSelectExec = ctlEdit.Exec_Del.FromTop_aftA_in Then
                         '選択文字位置から、文字列A
                         middleID = strObjData.IndexOf(strA, enmSearchType)
                     Else
@@ -1290,7 +1291,7 @@ Public Class frmMain
                         ' and 5 use the first A, 6 and 7 the last. "k=v;x" with A=";" gives "k=v;"
                         ' in mode 4 and "k=v" in mode 5. When A is not found, the untrimmed
                         ' original line is returned.
-                        If gstuScr.EDIT.intSelectExec = 4 Or gstuScr.EDIT.intSelectExec = 6 Then
+                        If gstuScr.EDIT.intSelectExec = ctlEdit.Exec_Del.FromTop_aftA Or gstuScr.EDIT.intSelectExec = ctlEdit.Exec_Del.FromEnd_aftA Then
                             'chkLastStr=ON 及び chkBackStr=OFF の場合
                             middleID = middleID + strA.Length
                         Else
@@ -1300,8 +1301,9 @@ Public Class frmMain
                         strResult = strObjData.Remove(middleID)
                         strResult = fAddBlank(strResult, intFrntBlank, intBackBlank)
                     End If
-                Case 8, 9, 10, 11
-                    If gstuScr.EDIT.intSelectExec = 8 Or gstuScr.EDIT.intSelectExec = 9 Then
+                Case ctlEdit.Exec_Del.FromTop_befA, ctlEdit.Exec_Del.FromTop_befA_in, _
+                    ctlEdit.Exec_Del.FromEnd_befA, ctlEdit.Exec_Del.FromEnd_befA_in
+                    If gstuScr.EDIT.intSelectExec = ctlEdit.Exec_Del.FromTop_befA Or gstuScr.EDIT.intSelectExec = ctlEdit.Exec_Del.FromTop_befA_in Then
                         '選択文字位置から、文字列A
                         middleID = strObjData.IndexOf(strA, enmSearchType)
                     Else
@@ -1311,23 +1313,26 @@ Public Class frmMain
                     If middleID > -1 Then
                         ' Modes 8 and 10 keep A, while 9 and 11 drop it. "k=v;x" with A=";" gives
                         ' ";x" in mode 8 and "x" in mode 9.
-                        If gstuScr.EDIT.intSelectExec = 8 Or gstuScr.EDIT.intSelectExec = 10 Then
+                        If gstuScr.EDIT.intSelectExec = ctlEdit.Exec_Del.FromTop_befA Or gstuScr.EDIT.intSelectExec = ctlEdit.Exec_Del.FromEnd_befA Then
                             'chkLastStr=ON 及び chkBackStr=OFF の場合
                             middleID = middleID
-                        ElseIf gstuScr.EDIT.intSelectExec = 9 Or gstuScr.EDIT.intSelectExec = 11 Then
+                        ElseIf gstuScr.EDIT.intSelectExec = ctlEdit.Exec_Del.FromTop_befA_in Or gstuScr.EDIT.intSelectExec = ctlEdit.Exec_Del.FromEnd_befA_in Then
                             'chkLastStr=OFF
                             middleID = middleID + strA.Length
                         End If
                         strResult = strObjData.Substring(middleID)
                         strResult = fAddBlank(strResult, intFrntBlank, intBackBlank)
                     End If
-                Case 12, 13, 14, 15, 16, 17, 18, 19
+                Case ctlEdit.Exec_Del.FromTop_AtoB, ctlEdit.Exec_Del.FromTop_AtoB_inA, _
+                    ctlEdit.Exec_Del.FromTop_AtoB_inB, ctlEdit.Exec_Del.FromTop_AtoB_in, _
+                    ctlEdit.Exec_Del.FromEnd_AtoB, ctlEdit.Exec_Del.FromEnd_AtoB_inA, _
+                    ctlEdit.Exec_Del.FromEnd_AtoB_inB, ctlEdit.Exec_Del.FromEnd_AtoB_in
                     ' From here on intY is reused as the position of B, where -1 means not found.
                     intY = -1
-                    If gstuScr.EDIT.intSelectExec = 12 Or _
-                        gstuScr.EDIT.intSelectExec = 13 Or _
-                        gstuScr.EDIT.intSelectExec = 14 Or _
-                        gstuScr.EDIT.intSelectExec = 15 Then
+                    If gstuScr.EDIT.intSelectExec = ctlEdit.Exec_Del.FromTop_AtoB Or _
+                        gstuScr.EDIT.intSelectExec = ctlEdit.Exec_Del.FromTop_AtoB_inA Or _
+                        gstuScr.EDIT.intSelectExec = ctlEdit.Exec_Del.FromTop_AtoB_inB Or _
+                        gstuScr.EDIT.intSelectExec = ctlEdit.Exec_Del.FromTop_AtoB_in Then
                         '選択文字位置から、文字列A
                         middleID = strObjData.IndexOf(strA, enmSearchType)
                         If middleID > -1 Then
@@ -1356,23 +1361,23 @@ Public Class frmMain
                             ' A and 14/18 delete only B. blnChg tells which marker lies on the
                             ' left. "x[abc]y" with A="[" and B="]" gives "x[]y" in mode 12 and
                             ' "xy" in mode 15.
-                            If gstuScr.EDIT.intSelectExec = 12 OrElse _
-                                gstuScr.EDIT.intSelectExec = 16 Then
+                            If gstuScr.EDIT.intSelectExec = ctlEdit.Exec_Del.FromTop_AtoB OrElse _
+                                gstuScr.EDIT.intSelectExec = ctlEdit.Exec_Del.FromEnd_AtoB Then
                                 middleID = middleID + strA.Length
-                            ElseIf gstuScr.EDIT.intSelectExec = 13 OrElse _
-                                    gstuScr.EDIT.intSelectExec = 17 Then
+                            ElseIf gstuScr.EDIT.intSelectExec = ctlEdit.Exec_Del.FromTop_AtoB_inA OrElse _
+                                    gstuScr.EDIT.intSelectExec = ctlEdit.Exec_Del.FromEnd_AtoB_inA Then
                                 If blnChg Then
                                     middleID = middleID + strA.Length
                                     intY = intY + strB.Length
                                 End If
-                            ElseIf gstuScr.EDIT.intSelectExec = 14 OrElse _
-                                    gstuScr.EDIT.intSelectExec = 18 Then
+                            ElseIf gstuScr.EDIT.intSelectExec = ctlEdit.Exec_Del.FromTop_AtoB_inB OrElse _
+                                    gstuScr.EDIT.intSelectExec = ctlEdit.Exec_Del.FromEnd_AtoB_inB Then
                                 If Not blnChg Then
                                     middleID = middleID + strA.Length
                                     intY = intY + strB.Length
                                 End If
-                            ElseIf gstuScr.EDIT.intSelectExec = 15 OrElse _
-                                    gstuScr.EDIT.intSelectExec = 19 Then
+                            ElseIf gstuScr.EDIT.intSelectExec = ctlEdit.Exec_Del.FromTop_AtoB_in OrElse _
+                                    gstuScr.EDIT.intSelectExec = ctlEdit.Exec_Del.FromEnd_AtoB_in Then
                                 intY = intY + strB.Length
                             End If
 
@@ -1437,7 +1442,7 @@ Public Class frmMain
             End If
 
             Select Case gstuScr.EDIT.intSelectExec
-                Case 0  '全部置換
+                Case ctlEdit.Exec_Rep.AtoB  '全部置換
                     strResult = strObjData
                     ' Each pass searches on from the end of the B just put in (intY is reused as
                     ' that position), so a B that contains A is not replaced again.
@@ -1457,7 +1462,7 @@ Public Class frmMain
                         intY = middleID + strB.Length
                     Loop
                     strResult = fAddBlank(strResult, intFrntBlank, intBackBlank)
-                Case 1  '先頭から置換
+                Case ctlEdit.Exec_Rep.FromTop_Xmoji_chA  '先頭から置換
                     strResult = ""
                     If strObjData.Length > 0 Then
                         ' "abcdef" with X=2 and A="ZZ" gives "ZZcdef". X at or past the length
@@ -1469,7 +1474,7 @@ Public Class frmMain
                         End If
                     End If
                     strResult = fAddBlank(strResult, intFrntBlank, intBackBlank)
-                Case 2  '末尾から置換
+                Case ctlEdit.Exec_Rep.FromEnd_Xmoji_chA  '末尾から置換
                     strResult = ""
                     If strObjData.Length > 0 Then
                         ' "abcdef" with X=2 and A="ZZ" gives "abcdZZ".
@@ -1480,10 +1485,13 @@ Public Class frmMain
                         End If
                     End If
                     strResult = fAddBlank(strResult, intFrntBlank, intBackBlank)
-                Case 3, 4, 5, 6, 7, 8, 9, 10
+                Case ctlEdit.Exec_Rep.FromTop_AtoB_chC, ctlEdit.Exec_Rep.FromTop_AtoB_chC_inA, _
+                    ctlEdit.Exec_Rep.FromTop_AtoB_chC_inB, ctlEdit.Exec_Rep.FromTop_AtoB_chC_in, _
+                    ctlEdit.Exec_Rep.FromEnd_AtoB_chC, ctlEdit.Exec_Rep.FromEnd_AtoB_chC_inA, _
+                    ctlEdit.Exec_Rep.FromEnd_AtoB_chC_inB, ctlEdit.Exec_Rep.FromEnd_AtoB_chC_in
                     intY = -1
-                    If gstuScr.EDIT.intSelectExec = 3 Or gstuScr.EDIT.intSelectExec = 4 Or _
-                        gstuScr.EDIT.intSelectExec = 5 Or gstuScr.EDIT.intSelectExec = 6 Then
+                    If gstuScr.EDIT.intSelectExec = ctlEdit.Exec_Rep.FromTop_AtoB_chC Or gstuScr.EDIT.intSelectExec = ctlEdit.Exec_Rep.FromTop_AtoB_chC_inA Or _
+                        gstuScr.EDIT.intSelectExec = ctlEdit.Exec_Rep.FromTop_AtoB_chC_inB Or gstuScr.EDIT.intSelectExec = ctlEdit.Exec_Rep.FromTop_AtoB_chC_in Then
                         '選択文字位置から、文字列A
                         middleID = strObjData.IndexOf(strA, enmSearchType)
                         If middleID > -1 Then
@@ -1505,12 +1513,12 @@ Public Class frmMain
                             ' keep A, and 6/10 replace both. Modes 3 to 6 search forward from the
                             ' first A, and 7 to 10 search backward from the last A. "x[abc]y" with
                             ' A="[", B="]" and C="Q" gives "x[Q]y" in mode 3 and "xQy" in mode 6.
-                            If gstuScr.EDIT.intSelectExec = 3 OrElse _
-                                                gstuScr.EDIT.intSelectExec = 7 Then
+                            If gstuScr.EDIT.intSelectExec = ctlEdit.Exec_Rep.FromTop_AtoB_chC OrElse _
+                                                gstuScr.EDIT.intSelectExec = ctlEdit.Exec_Rep.FromEnd_AtoB_chC Then
                                 middleID = middleID + strA.Length
                                 intY = intY
-                            ElseIf gstuScr.EDIT.intSelectExec = 4 OrElse _
-                                    gstuScr.EDIT.intSelectExec = 8 Then
+                            ElseIf gstuScr.EDIT.intSelectExec = ctlEdit.Exec_Rep.FromTop_AtoB_chC_inA OrElse _
+                                    gstuScr.EDIT.intSelectExec = ctlEdit.Exec_Rep.FromEnd_AtoB_chC_inA Then
                                 If Not blnChg Then
                                     middleID = middleID
                                     intY = intY
@@ -1518,8 +1526,8 @@ Public Class frmMain
                                     middleID = middleID + strA.Length
                                     intY = intY + strB.Length
                                 End If
-                            ElseIf gstuScr.EDIT.intSelectExec = 5 OrElse _
-                                    gstuScr.EDIT.intSelectExec = 9 Then
+                            ElseIf gstuScr.EDIT.intSelectExec = ctlEdit.Exec_Rep.FromTop_AtoB_chC_inB OrElse _
+                                    gstuScr.EDIT.intSelectExec = ctlEdit.Exec_Rep.FromEnd_AtoB_chC_inB Then
                                 If Not blnChg Then
                                     middleID = middleID + strA.Length
                                     intY = intY + strB.Length
@@ -1527,8 +1535,8 @@ Public Class frmMain
                                     middleID = middleID
                                     intY = intY
                                 End If
-                            ElseIf gstuScr.EDIT.intSelectExec = 6 _
-                            OrElse gstuScr.EDIT.intSelectExec = 10 Then
+                            ElseIf gstuScr.EDIT.intSelectExec = ctlEdit.Exec_Rep.FromTop_AtoB_chC_in _
+                            OrElse gstuScr.EDIT.intSelectExec = ctlEdit.Exec_Rep.FromEnd_AtoB_chC_in Then
 
                                 middleID = middleID
                                 ' After a swap, strB holds the text that matched at intY, so
@@ -1582,21 +1590,21 @@ Public Class frmMain
             End If
 
             Select Case gstuScr.EDIT.intSelectExec
-                Case 0  '空行を含む先頭から
+                Case ctlEdit.Exec_Ins.FromTop_A  '空行を含む先頭から
                     strResult = strA & strObjData
-                Case 1  '空行以外先頭から
+                Case ctlEdit.Exec_Ins.FromTop_AnotBL  '空行以外先頭から
                     ' Modes 1 and 3 test the untrimmed line, so a line holding only blanks still
                     ' counts as non-empty.
                     If strData.Length > 0 Then
                         strResult = strA & strObjData
                     End If
-                Case 2  '空行を含む末尾から
+                Case ctlEdit.Exec_Ins.FromEnd_A  '空行を含む末尾から
                     strResult = strObjData & strA
-                Case 3  '空行以外の末尾から
+                Case ctlEdit.Exec_Ins.FromEnd_AnotBL  '空行以外の末尾から
                     If strData.Length > 0 Then
                         strResult = strObjData & strA
                     End If
-                Case 4   '選択文字の前から
+                Case ctlEdit.Exec_Ins.FromTop_AonX   '選択文字の前から
                     ' X is the 1-based position where A will start. "abcdef" with X=3 and A="Z"
                     ' gives "abZcdef". A shorter line is padded with spaces, so "ab" with X=5
                     ' gives "ab", two spaces, then "Z".
@@ -1605,7 +1613,7 @@ Public Class frmMain
                     Else
                         strResult = strObjData & Space(intX - 1 - strObjData.Length) & strA
                     End If
-                Case 5  '選択文字の後ろから
+                Case ctlEdit.Exec_Ins.FromEnd_AonX  '選択文字の後ろから
                     If strObjData.Length > intX - 1 Then
                         ' Counted from the end: "abcdef" with X=2 and A="Z" gives "abcdeZf".
                         strResult = strObjData.Insert(strObjData.Length - intX + 1, strA)
@@ -2236,7 +2244,11 @@ Public Class frmMain
             If enmKbn = ctlEdit.ExecKbn.Del Then
                 '処理区分＝削除の場合
                 Select Case intIdx
-                    Case 2, 4, 5, 8, 9, 12, 13, 14, 15
+                    Case ctlEdit.Exec_Del.FromTop_Xmoji, ctlEdit.Exec_Del.FromTop_aftA, _
+                        ctlEdit.Exec_Del.FromTop_aftA_in, ctlEdit.Exec_Del.FromTop_befA, _
+                        ctlEdit.Exec_Del.FromTop_befA_in, ctlEdit.Exec_Del.FromTop_AtoB, _
+                        ctlEdit.Exec_Del.FromTop_AtoB_inA, ctlEdit.Exec_Del.FromTop_AtoB_inB, _
+                        ctlEdit.Exec_Del.FromTop_AtoB_in
                         strLoc = "先頭"
                     Case Else
                         strLoc = "末尾"
@@ -2244,7 +2256,9 @@ Public Class frmMain
             ElseIf enmKbn = ctlEdit.ExecKbn.Rep Then
                 '処理区分＝置換の場合
                 Select Case intIdx
-                    Case 1, 3, 4, 5, 6
+                    Case ctlEdit.Exec_Rep.FromTop_Xmoji_chA, ctlEdit.Exec_Rep.FromTop_AtoB_chC, _
+                        ctlEdit.Exec_Rep.FromTop_AtoB_chC_inA, ctlEdit.Exec_Rep.FromTop_AtoB_chC_inB, _
+                        ctlEdit.Exec_Rep.FromTop_AtoB_chC_in
                         strLoc = "先頭"
                     Case Else
                         strLoc = "末尾"
@@ -2252,7 +2266,8 @@ Public Class frmMain
             ElseIf enmKbn = ctlEdit.ExecKbn.Ins Then
                 '処理区分＝挿入の場合
                 Select Case intIdx
-                    Case 0, 1, 4
+                    Case ctlEdit.Exec_Ins.FromTop_A, ctlEdit.Exec_Ins.FromTop_AnotBL, _
+                        ctlEdit.Exec_Ins.FromTop_AonX
                         strLoc = "先頭"
                     Case Else
                         strLoc = "末尾"
@@ -2262,33 +2277,38 @@ Public Class frmMain
             If enmKbn = ctlEdit.ExecKbn.Del Then
                 ' 削除処理の場合
                 Select Case intIdx
-                    Case 0  '全部削除
+                    Case ctlEdit.Exec_Del.TargetRow  '全部削除
                         strExec1 = "対象行をすべて削除します。"
-                    Case 1  '選択位置から
+                    Case ctlEdit.Exec_Del.XtoY  '選択位置から
                         strExec1 = strX & "文字目から" & strY & "文字削除します。"
-                    Case 2, 3  '先頭から
+                    Case ctlEdit.Exec_Del.FromTop_Xmoji, ctlEdit.Exec_Del.FromEnd_Xmoji  '先頭から
                         strExec1 = strLoc & "から" & strX & "文字削除します。"
-                    Case 4, 5, 6, 7 '選択文字位置から
+                    Case ctlEdit.Exec_Del.FromTop_aftA, ctlEdit.Exec_Del.FromTop_aftA_in, _
+                        ctlEdit.Exec_Del.FromEnd_aftA, ctlEdit.Exec_Del.FromEnd_aftA_in '選択文字位置から
                         strExec1 = strLoc & "から検索し、" & strA & "以降を削除します。"
-                        If intIdx = 4 OrElse intIdx = 6 Then
+                        If intIdx = ctlEdit.Exec_Del.FromTop_aftA OrElse intIdx = ctlEdit.Exec_Del.FromEnd_aftA Then
                             strExec1 = strExec1 & vbCrLf & "（" & strA & "は削除対象外）"
                         Else
                             strExec1 = strExec1 & vbCrLf & "（" & strA & "は削除対象）"
                         End If
-                    Case 8, 9, 10, 11 '選択文字位置から
+                    Case ctlEdit.Exec_Del.FromTop_befA, ctlEdit.Exec_Del.FromTop_befA_in, _
+                        ctlEdit.Exec_Del.FromEnd_befA, ctlEdit.Exec_Del.FromEnd_befA_in '選択文字位置から
                         strExec1 = strLoc & "から検索し、" & strA & "以前を削除します。"
-                        If intIdx = 8 OrElse intIdx = 10 Then
+                        If intIdx = ctlEdit.Exec_Del.FromTop_befA OrElse intIdx = ctlEdit.Exec_Del.FromEnd_befA Then
                             strExec1 = strExec1 & vbCrLf & "（" & strA & "は削除対象外）"
                         Else
                             strExec1 = strExec1 & vbCrLf & "（" & strA & "は削除対象）"
                         End If
-                    Case 12, 13, 14, 15, 16, 17, 18, 19
+                    Case ctlEdit.Exec_Del.FromTop_AtoB, ctlEdit.Exec_Del.FromTop_AtoB_inA, _
+                        ctlEdit.Exec_Del.FromTop_AtoB_inB, ctlEdit.Exec_Del.FromTop_AtoB_in, _
+                        ctlEdit.Exec_Del.FromEnd_AtoB, ctlEdit.Exec_Del.FromEnd_AtoB_inA, _
+                        ctlEdit.Exec_Del.FromEnd_AtoB_inB, ctlEdit.Exec_Del.FromEnd_AtoB_in
                         strExec1 = strLoc & "から検索し、" & strA & "から" & strB & "までを削除します。"
-                        If intIdx = 12 OrElse intIdx = 16 Then
+                        If intIdx = ctlEdit.Exec_Del.FromTop_AtoB OrElse intIdx = ctlEdit.Exec_Del.FromEnd_AtoB Then
                             strExec1 = strExec1 & vbCrLf & "（" & strA & "，" & strB & "は削除対象外）"
-                        ElseIf intIdx = 13 OrElse intIdx = 17 Then
+                        ElseIf intIdx = ctlEdit.Exec_Del.FromTop_AtoB_inA OrElse intIdx = ctlEdit.Exec_Del.FromEnd_AtoB_inA Then
                             strExec1 = strExec1 & vbCrLf & "（" & strA & "のみ削除対象）"
-                        ElseIf intIdx = 14 OrElse intIdx = 18 Then
+                        ElseIf intIdx = ctlEdit.Exec_Del.FromTop_AtoB_inB OrElse intIdx = ctlEdit.Exec_Del.FromEnd_AtoB_inB Then
                             strExec1 = strExec1 & vbCrLf & "（" & strB & "のみ削除対象）"
                         Else
                             strExec1 = strExec1 & vbCrLf & "（" & strA & "，" & strB & "は削除対象）"
@@ -2297,17 +2317,20 @@ Public Class frmMain
             ElseIf enmKbn = ctlEdit.ExecKbn.Rep Then
                 '置換処理の場合
                 Select Case intIdx
-                    Case 0  '全部置換
+                    Case ctlEdit.Exec_Rep.AtoB  '全部置換
                         strExec1 = strA & "を" & strB & "に置換します。"
-                    Case 1, 2  '先頭・末尾から置換
+                    Case ctlEdit.Exec_Rep.FromTop_Xmoji_chA, ctlEdit.Exec_Rep.FromEnd_Xmoji_chA  '先頭・末尾から置換
                         strExec1 = strLoc & "から" & strX & "文字分を" & strA & "で置換します。"
-                    Case 3, 4, 5, 6, 7, 8, 9, 10  '選択文字位置から
+                    Case ctlEdit.Exec_Rep.FromTop_AtoB_chC, ctlEdit.Exec_Rep.FromTop_AtoB_chC_inA, _
+                        ctlEdit.Exec_Rep.FromTop_AtoB_chC_inB, ctlEdit.Exec_Rep.FromTop_AtoB_chC_in, _
+                        ctlEdit.Exec_Rep.FromEnd_AtoB_chC, ctlEdit.Exec_Rep.FromEnd_AtoB_chC_inA, _
+                        ctlEdit.Exec_Rep.FromEnd_AtoB_chC_inB, ctlEdit.Exec_Rep.FromEnd_AtoB_chC_in  '選択文字位置から
                         strExec1 = strLoc & "から検索し、" & strA & "から" & strB & "までを" & strC & "に置換します。"
-                        If intIdx = 3 OrElse intIdx = 7 Then
+                        If intIdx = ctlEdit.Exec_Rep.FromTop_AtoB_chC OrElse intIdx = ctlEdit.Exec_Rep.FromEnd_AtoB_chC Then
                             strExec1 = strExec1 & vbCrLf & "（" & strA & "，" & strB & "は置換対象外）"
-                        ElseIf intIdx = 4 OrElse intIdx = 8 Then
+                        ElseIf intIdx = ctlEdit.Exec_Rep.FromTop_AtoB_chC_inA OrElse intIdx = ctlEdit.Exec_Rep.FromEnd_AtoB_chC_inA Then
                             strExec1 = strExec1 & vbCrLf & "（" & strA & "は置換対象）"
-                        ElseIf intIdx = 5 OrElse intIdx = 9 Then
+                        ElseIf intIdx = ctlEdit.Exec_Rep.FromTop_AtoB_chC_inB OrElse intIdx = ctlEdit.Exec_Rep.FromEnd_AtoB_chC_inB Then
                             strExec1 = strExec1 & vbCrLf & "（" & strB & "は置換対象）"
                         Else
                             strExec1 = strExec1 & vbCrLf & "（" & strA & "，" & strB & "は置換対象）"
@@ -2316,14 +2339,15 @@ Public Class frmMain
             ElseIf enmKbn = ctlEdit.ExecKbn.Ins Then
                 '挿入処理の場合
                 Select Case intIdx
-                    Case 0, 1, 2, 3   '先頭・末尾
+                    Case ctlEdit.Exec_Ins.FromTop_A, ctlEdit.Exec_Ins.FromTop_AnotBL, _
+                        ctlEdit.Exec_Ins.FromEnd_A, ctlEdit.Exec_Ins.FromEnd_AnotBL   '先頭・末尾
                         strExec1 = strLoc & "に" & strA & "を挿入します。"
-                        If intIdx = 0 OrElse intIdx = 2 Then
+                        If intIdx = ctlEdit.Exec_Ins.FromTop_A OrElse intIdx = ctlEdit.Exec_Ins.FromEnd_A Then
                             strExec1 = strExec1 & "（空行を含む）"
                         Else
                             strExec1 = strExec1 & "（空行以外）"
                         End If
-                    Case 4, 5  '選択文字位置から
+                    Case ctlEdit.Exec_Ins.FromTop_AonX, ctlEdit.Exec_Ins.FromEnd_AonX  '選択文字位置から
                         strExec1 = strLoc & "から" & strX & "文字目に" & strA & "を挿入します。"
                 End Select
             End If
