@@ -174,13 +174,12 @@ Module basMain
                         Optional ByVal strDefault As String = Nothing) As String
 
     Dim strAns As StringBuilder
-    Dim intRtn As UInt32
 
     strAns = New StringBuilder(CintBuffLen)
 
     ' The return count is ignored. A missing entry yields strDefault, or an empty string when
     ' strDefault is Nothing.
-    intRtn = GetPrivateProfileString(strSectin, strEntry, strDefault, strAns, Convert.ToUInt32(strAns.Capacity), gstrPathInifile)
+    GetPrivateProfileString(strSectin, strEntry, strDefault, strAns, Convert.ToUInt32(strAns.Capacity), gstrPathInifile)
 
     gfGetIniInfo = strAns.ToString()
 

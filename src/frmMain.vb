@@ -635,7 +635,6 @@ Public Class frmMain
         Dim strDirs() As String
         Dim i As Integer    'ファイル拡張子
         Dim j As Integer    '検索対象ファイル
-        Dim k As Integer    'フォルダ別ファイル
         Dim cnt As Integer  '処理済ファイル数計算用
         Try
             For i = gstuScr.AREA.strFilePattern.GetLowerBound(0) To gstuScr.AREA.strFilePattern.GetUpperBound(0)
@@ -650,15 +649,14 @@ Public Class frmMain
                             If fFoundFileCheck(strFiles(j)) Then
                                 ' The array grows by one per file.
                                 ReDim Preserve gstuFileInfo(cnt)
-                                k = cnt
-                                gstuFileInfo(k).strFilePath = strFiles(j)
-                                gstuFileInfo(k).strFileName = IO.Path.GetFileName(strFiles(j))
-                                gstuFileInfo(k).strFolder = IO.Path.GetDirectoryName(strFiles(j))
-                                gstuFileInfo(k).dtUpdate = IO.File.GetLastWriteTime(strFiles(j))
-                                gstuFileInfo(k).intFindLineCnt = 0
-                                gstuFileInfo(k).stuLineInfo = Nothing
-                                gstuFileInfo(k).blnExecTargetExt = fCheckExt(strFiles(j))
-                                gstuFileInfo(k).blnExecTargetSel = False
+                                gstuFileInfo(cnt).strFilePath = strFiles(j)
+                                gstuFileInfo(cnt).strFileName = IO.Path.GetFileName(strFiles(j))
+                                gstuFileInfo(cnt).strFolder = IO.Path.GetDirectoryName(strFiles(j))
+                                gstuFileInfo(cnt).dtUpdate = IO.File.GetLastWriteTime(strFiles(j))
+                                gstuFileInfo(cnt).intFindLineCnt = 0
+                                gstuFileInfo(cnt).stuLineInfo = Nothing
+                                gstuFileInfo(cnt).blnExecTargetExt = fCheckExt(strFiles(j))
+                                gstuFileInfo(cnt).blnExecTargetSel = False
 
                                 cnt = cnt + 1
                             End If

@@ -228,9 +228,9 @@ Public Class frmSetEdit
                 gsSetIniInfo(strKey, "VAL_Y", .prpY.ToString)
                 ' Only these three values are written inside double quotes. fInputData_Load does
                 ' no unquoting of its own.
-                gsSetIniInfo(strKey, "VAL_A", """" & .prpA.ToString & """")
-                gsSetIniInfo(strKey, "VAL_B", """" & .prpB.ToString & """")
-                gsSetIniInfo(strKey, "VAL_C", """" & .prpC.ToString & """")
+                gsSetIniInfo(strKey, "VAL_A", """" & .prpA & """")
+                gsSetIniInfo(strKey, "VAL_B", """" & .prpB & """")
+                gsSetIniInfo(strKey, "VAL_C", """" & .prpC & """")
 
                 ' Written as Boolean.ToString, which is the same form as the CStr(False) default
                 ' on load.
