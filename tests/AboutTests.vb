@@ -1,4 +1,4 @@
-''' <summary>Job 12: version information.</summary>
+''' <summary>Version information.</summary>
 Public Class AboutTests
 
   <Fact>

@@ -1,4 +1,4 @@
-''' <summary>Job 11: the external editor setting and its use.</summary>
+''' <summary>The external editor setting and its use.</summary>
 Public Class EditorTests
 
   <Fact>

@@ -1,4 +1,4 @@
-''' <summary>Jobs 5 to 9: search, the result list, search then edit, edit all, encodings; and the save methods.</summary>
+''' <summary>Search, the result list, search then edit, edit all, encodings; and the save methods.</summary>
 Public Class RunTests
 
   Private Shared Function Crlf(ParamArray lines As String()) As String

@@ -1,4 +1,4 @@
-''' <summary>Jobs 2, 3, 4, 10, 13 and 14: the settings dialogs and options, driven from the main window.</summary>
+''' <summary>The settings dialogs and options, driven from the main window.</summary>
 Public Class SettingsTests
 
   <Fact>

@@ -1,4 +1,4 @@
-''' <summary>Job 1, start, and the settings file it reads.</summary>
+''' <summary>Start, and the settings file it reads.</summary>
 Public Class StartTests
 
   <Fact>
